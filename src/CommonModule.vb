@@ -1,3 +1,5 @@
+Imports System.Text.RegularExpressions
+
 ''' <summary>
 ''' The values shared by the main menu, the seven editors and the graph windows. The editors'
 ''' analysis() copies their fields into these before each generate, plot or time estimate.
@@ -61,5 +63,68 @@ Module CommonModule
 
     'マルチパス DLL用 (3:早送り高さ)
     Public Pmd(10) As Double
+
+    ''' <summary>One G00 (Rapid) or G01 move of an NC file, with the modal feed F in mm/min.</summary>
+    Public Class NcMove
+        Public Rapid As Boolean
+        Public X1, Y1, Z1, X2, Y2, Z2 As Double
+        Public F As Double
+    End Class
+
+    ''' <summary>
+    ''' Reads an NC file of the editors' dialect: absolute G00/G01 moves (modal, G00 at the start),
+    ''' G90, G92 (sets the position), F (modal), S and M; "%" lines and (...) comments are passed
+    ''' over. The tool starts at X0 Y0 and startZ, or, when startZ is Nothing, at the first Z of
+    ''' the file (that of the G92 or G00 header). Any other word throws.
+    ''' </summary>
+    Public Function ReadNcMoves(ByVal path As String, ByVal startZ As Double?) As List(Of NcMove)
+        Dim moves As New List(Of NcMove)
+        Dim x, y As Double
+        Dim z As Double? = startZ
+        Dim g As Integer = 0
+        Dim f As Double = 0
+        Dim word As New Regex("\G([A-Z])([-+]?[0-9.,]+)")
+
+        For Each blk As String In System.IO.File.ReadAllLines(path)
+            blk = Regex.Replace(blk, "\([^)]*\)", "").Trim()
+            If blk = "" Or blk = "%" Then Continue For
+
+            Dim tx As Double? = Nothing, ty As Double? = Nothing, tz As Double? = Nothing
+            Dim setPos As Boolean = False
+            Dim pos As Integer = 0
+            Do While pos < blk.Length
+                Dim m = word.Match(blk, pos)
+                If Not m.Success Then Throw New FormatException(blk)
+                pos += m.Length
+                Dim v As Double = CDbl(m.Groups(2).Value)
+                Select Case m.Groups(1).Value
+                    Case "G"
+                        Select Case v
+                            Case 0, 1 : g = CInt(v)
+                            Case 92 : setPos = True
+                            Case 90
+                            Case Else : Throw New FormatException(blk)
+                        End Select
+                    Case "X" : tx = v
+                    Case "Y" : ty = v
+                    Case "Z" : tz = v
+                    Case "F" : f = v
+                    Case "S", "M"
+                    Case Else : Throw New FormatException(blk)
+                End Select
+            Loop
+
+            If Not z.HasValue Then z = tz
+            If setPos Then
+                x = If(tx, x) : y = If(ty, y) : z = If(tz, z)
+            ElseIf tx.HasValue Or ty.HasValue Or tz.HasValue Then
+                Dim mv As New NcMove With {.Rapid = (g = 0), .F = f,
+                    .X1 = x, .Y1 = y, .Z1 = z.GetValueOrDefault(), .X2 = If(tx, x), .Y2 = If(ty, y), .Z2 = If(tz, z.GetValueOrDefault())}
+                moves.Add(mv)
+                x = mv.X2 : y = mv.Y2 : z = mv.Z2
+            End If
+        Next
+        Return moves
+    End Function
 
 End Module
