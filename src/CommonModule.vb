@@ -64,6 +64,11 @@ Module CommonModule
     'マルチパス DLL用 (3:早送り高さ)
     Public Pmd(10) As Double
 
+    '加工時間 (分)  GetNcTimeが求め、FormNcTimeが表示する
+    Public NcRapidTime As Double            '早送り
+    Public NcCutTime As Double              '切削
+    Public NcTotalTime As Double            '合計
+
     ''' <summary>One G00 (Rapid) or G01 move of an NC file, with the modal feed F in mm/min.</summary>
     Public Class NcMove
         Public Rapid As Boolean
@@ -125,6 +130,33 @@ Module CommonModule
             End If
         Next
         Return moves
+    End Function
+
+    ''' <summary>
+    ''' Estimates the machining time of an NC file, starting at X0 Y0 Z = Pmd(3), into NcRapidTime,
+    ''' NcCutTime and NcTotalTime (minutes). A G00 move takes the longest of its axes at FastX,
+    ''' FastY, FastZ (mm/min) times G00Hosei; a G01 move its length over F times G01Hosei.
+    ''' Returns 1 on any error, a zero rate or F included, 0 otherwise.
+    ''' </summary>
+    Public Function GetNcTime(ByVal path As String) As Integer
+        Try
+            If FastX <= 0 Or FastY <= 0 Or FastZ <= 0 Then Return 1
+            Dim rapid As Double = 0, cut As Double = 0
+            For Each m As NcMove In ReadNcMoves(path, Pmd(3))
+                If m.Rapid Then
+                    rapid += Math.Max(Math.Abs(m.X2 - m.X1) / FastX, Math.Max(Math.Abs(m.Y2 - m.Y1) / FastY, Math.Abs(m.Z2 - m.Z1) / FastZ))
+                Else
+                    If m.F <= 0 Then Return 1
+                    cut += Math.Sqrt((m.X2 - m.X1) ^ 2 + (m.Y2 - m.Y1) ^ 2 + (m.Z2 - m.Z1) ^ 2) / m.F
+                End If
+            Next
+            NcRapidTime = rapid * G00Hosei
+            NcCutTime = cut * G01Hosei
+            NcTotalTime = NcRapidTime + NcCutTime
+            Return 0
+        Catch ex As Exception
+            Return 1
+        End Try
     End Function
 
 End Module

@@ -1247,9 +1247,9 @@ Public Class FormInside2
         End If
         If Not File.Exists(FilePath3) Then
             If English = True Then
-                MessageBox.Show("There is no Check NC file.", "Confirmation")
+                MessageBox.Show("There is no Base Plane Finish NC file.", "Confirmation")
             Else
-                MessageBox.Show("チェックＮＣファイル名が存在しません。", "確認")
+                MessageBox.Show("底面仕上げＮＣファイル名が存在しません。", "確認")
             End If
             Exit Sub
         End If
