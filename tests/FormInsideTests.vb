@@ -1,0 +1,135 @@
+Public Class FormInsideTests
+
+    Private Shared ReadOnly Dir As String = Application.StartupPath
+
+    ''' <summary>Opens the editor, as the main menu does after the licence check, and fills its fields.</summary>
+    Private Shared Function OpenFilled() As FormInside
+        English = True
+        Dim f As New FormInside
+        f.Show()
+        f.txtDia.Text = "12" : f.txtCornerR.Text = "4.8" : f.txtFeed.Text = "300" : f.txtSpeed.Text = "1000"
+        f.txtZkirikomi.Text = "1" : f.txtMiniHaba.Text = "7" : f.txtMaxHaba.Text = "8" : f.txtRmenPitch.Text = "1"
+        f.txtNokosi.Text = "0.2" : f.txtZrapid.Text = "10" : f.txtXHaba.Text = "30" : f.txtDepth.Text = "15"
+        f.txtRad.Text = "10" : f.txtYstart.Text = "0" : f.txtYend.Text = "30" : f.txtDir.Text = Dir
+        f.txtFile.Text = "ins.nc" : f.txtFile2.Text = "insc.nc" : f.txtFile3.Text = "insp.nc"
+        f.RdoBtnYes.Checked = True : f.RdoBtn1way.Checked = True
+        Return f
+    End Function
+
+    <Fact>
+    Public Sub ExeWritesTheNcBasePlaneAndCheckFiles()
+        Using w As New ModalWatcher, f As FormInside = OpenFilled()
+            f.btnExe.PerformClick()
+            f.Close()
+            Assert.Equal("finished!", w.Texts.Last())
+        End Using
+        Dim nc() As String = IO.File.ReadAllLines(IO.Path.Combine(Dir, "ins.nc"))
+        ' Tool corner 4.8 + remainder 0.2 = 5; one Z step (1) under its top it is 3 in from the wall
+        ' line, so the span runs from 6.2 - (5 - 3) = 4.2 to the far wall 6.2 - 30 = -23.8, 28 wide:
+        ' four passes of 7, the first at -2.8, at Z 0.2 - 1.
+        Assert.Equal("(INNER R CHAMFER)", nc(1))
+        Assert.Equal({"G90G92X0Y0Z10.000", "S1000", "F300", "M03", "( ----------------- VERTICAL CUT ------------------ )",
+                      "G00X-2.800Y0.000", "G00Z9.200", "G01Z-0.800", "G01Y30.000", "G00Z10.000"}, nc.Skip(6).Take(10))
+        ' The arc's bottom level: corner 10 - width 30 + (tool radius 6 - corner 4.8) = -18.8, at depth
+        ' 15 less the remainder.
+        Dim rev As Integer = Array.IndexOf(nc, "( ----------------- R REVISION ----------------- )")
+        Assert.Equal({"G00X-18.800Y0.000", "G00Z-4.800", "G01Z-14.800", "G01Y30.000", "G00Z10.000"}, nc.Skip(rev - 5).Take(5))
+        Assert.Equal({"G00X0Y0", "M05", "M02", "%"}, nc.Skip(nc.Length - 4))
+        Dim pl() As String = IO.File.ReadAllLines(IO.Path.Combine(Dir, "insp.nc"))
+        ' Floor at the full depth from 4.2 to -18.8: 23 in three passes, the first at 4.2 - 23 / 3.
+        Assert.Equal("(INNER R CHAMFER --- BASE PLANE FINISH)", pl(1))
+        Assert.Equal({"G00X-3.467Y0.000", "G00Z-5.000", "G01Z-15.000"}, pl.Skip(9).Take(3))
+        Dim chk() As String = IO.File.ReadAllLines(IO.Path.Combine(Dir, "insc.nc"))
+        ' The arc of radius 10 - 5 = 5 traced at 3 and 4 under its centre: X = -18.8 - 5 * 0.8 and
+        ' -18.8 - 5 * 0.6, Z = 10 - 15 - 3 - 4.8 and 10 - 15 - 4 - 4.8.
+        Assert.Equal("(CHECK INNER R CHAMFER)", chk(1))
+        Assert.Equal({"G01X-22.800Z-12.800", "G01X-21.800Z-13.800", "G01X-18.800Z-14.800", "M01", "M03", "G00Z10.000",
+                      "G00X0Y0", "M05", "M02", "%"}, chk.Skip(chk.Length - 10))
+    End Sub
+
+    <Fact>
+    Public Sub BlankFieldGivesItsMessageAndWritesNothing()
+        Dim names() As String = {"insblank.nc", "insblankc.nc", "insblankp.nc"}
+        For Each n As String In names
+            IO.File.Delete(IO.Path.Combine(Dir, n))
+        Next
+        Using w As New ModalWatcher, f As FormInside = OpenFilled()
+            f.txtFile.Text = names(0) : f.txtFile2.Text = names(1) : f.txtFile3.Text = names(2)
+            f.txtRmenPitch.Text = ""
+            f.btnExe.PerformClick()
+            f.Close()
+            Assert.Equal({"Fill out the Blank."}, w.Texts)
+        End Using
+        Assert.False(names.Any(Function(n) IO.File.Exists(IO.Path.Combine(Dir, n))))
+    End Sub
+
+    <Fact>
+    Public Sub FieldsComeBackFromTheIniFile()
+        Using f As FormInside = OpenFilled()
+            f.txtRmenPitch.Text = "0.7"
+            f.RdoBtnNo.Checked = True : f.RdoBtn2way.Checked = True
+            f.Close()
+        End Using
+        Using f As New FormInside
+            f.Show()
+            Assert.Equal("0.7", f.txtRmenPitch.Text)
+            Assert.Equal("insp.nc", f.txtFile3.Text)
+            Assert.True(f.RdoBtnNo.Checked And f.RdoBtn2way.Checked)
+            f.Close()
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub DisplayButtonsOpenTheGraphWindow()
+        Using w As New ModalWatcher, f As FormInside = OpenFilled()
+            f.btnExe.PerformClick()
+            f.BtnDisp.PerformClick()
+            f.BtnDispCheck.PerformClick()
+            f.btnDispS.PerformClick()
+            f.Close()
+            Assert.Equal(3, w.Captions.Where(Function(c) c = "Inside Radial Chamfer  ( Grid 10mm )").Count())
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub TimeButtonTimesTheMainFile()
+        ' From X0 Y0 at the rapid height 10, a cut to Z0 at F100 takes 0.1 min.
+        IO.File.WriteAllLines(IO.Path.Combine(Dir, "instime.nc"), {"G01Z0.000F100"})
+        FastX = 1000 : FastY = 1000 : FastZ = 1000 : G00Hosei = 1 : G01Hosei = 1
+        Dim shown As New List(Of String)
+        Using w As New ModalWatcher, f As FormInside = OpenFilled()
+            w.OnModal = Sub(t) shown.AddRange({CType(t, FormNcTime).LblFile.Text, CType(t, FormNcTime).LblTotal.Text})
+            f.txtFile.Text = "instime.nc"
+            f.BtnTimeA.PerformClick()
+            FastX = 0
+            f.BtnTimeA.PerformClick()
+            f.Close()
+            Assert.Equal({"instime.nc", "0.10 min"}, shown)
+            Assert.Equal("Ther is an Error. and Can't Excecute.", w.Texts.Last())
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub EditButtonsRunTheEditorWithTheirFiles()
+        Dim script As String = IO.Path.Combine(Dir, "ins-editor.sh")
+        Dim record As String = IO.Path.Combine(Dir, "ins-editor.out")
+        IO.File.WriteAllText(script, "#!/bin/sh" & vbLf & "printf %s ""$1"" > """ & record & """" & vbLf)
+        Process.Start("chmod", "+x " & script).WaitForExit()
+        UseEditor = script
+        Dim edited = Function(b As Button) As String
+                         IO.File.Delete(record)
+                         b.PerformClick()
+                         For i As Integer = 1 To 50
+                             If IO.File.Exists(record) AndAlso IO.File.ReadAllText(record) <> "" Then Exit For
+                             Threading.Thread.Sleep(100)
+                         Next
+                         Return IO.File.ReadAllText(record).Trim()
+                     End Function
+        Using f As FormInside = OpenFilled()
+            Assert.Equal({Dir & "\ins.nc", Dir & "\insc.nc", Dir & "\insp.nc"},
+                         {edited(f.btnEdit), edited(f.btnEditC), edited(f.btnEditS)})
+            f.Close()
+        End Using
+    End Sub
+
+End Class
