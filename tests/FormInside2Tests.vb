@@ -115,35 +115,19 @@ Public Class FormInside2Tests
         ' From X0 Y0 at the rapid height 10, a cut to Z0 at F100 takes 0.1 min.
         IO.File.WriteAllLines(IO.Path.Combine(Dir, "in2time.nc"), {"G01Z0.000F100"})
         FastX = 1000 : FastY = 1000 : FastZ = 1000 : G00Hosei = 1 : G01Hosei = 1
-        Dim shown As New List(Of String)
         Using w As New ModalWatcher, f As FormInside2 = OpenFilled()
-            w.OnModal = Sub(t) shown.AddRange({CType(t, FormNcTime).LblFile.Text, CType(t, FormNcTime).LblTotal.Text})
             f.txtFile.Text = "in2time.nc"
-            f.BtnTimeA.PerformClick()
+            Dim shown() As String = TimeShown(w, f.BtnTimeA)
             f.Close()
+            Assert.Equal({"in2time.nc", "0.00 min", "0.10 min", "0.10 min"}, shown)
         End Using
-        Assert.Equal({"in2time.nc", "0.10 min"}, shown)
     End Sub
 
     <Fact>
     Public Sub EditButtonsRunTheEditorWithTheirFiles()
-        Dim script As String = IO.Path.Combine(Dir, "in2-editor.sh")
-        Dim record As String = IO.Path.Combine(Dir, "in2-editor.out")
-        IO.File.WriteAllText(script, "#!/bin/sh" & vbLf & "printf %s ""$1"" > """ & record & """" & vbLf)
-        Process.Start("chmod", "+x " & script).WaitForExit()
-        UseEditor = script
-        Dim edited = Function(b As Button) As String
-                         IO.File.Delete(record)
-                         b.PerformClick()
-                         For i As Integer = 1 To 50
-                             If IO.File.Exists(record) AndAlso IO.File.ReadAllText(record) <> "" Then Exit For
-                             Threading.Thread.Sleep(100)
-                         Next
-                         Return IO.File.ReadAllText(record).Trim()
-                     End Function
         Using f As FormInside2 = OpenFilled()
             Assert.Equal({Dir & "\in2.nc", Dir & "\in2c.nc", Dir & "\in2p.nc"},
-                         {edited(f.btnEdit), edited(f.btnEditC), edited(f.btnEditS)})
+                         {Edited(f.btnEdit), Edited(f.btnEditC), Edited(f.btnEditS)})
             f.Close()
         End Using
     End Sub

@@ -115,37 +115,24 @@ Public Class FormInsideBTests
         ' The tool starts at the rapid height 20: 20 down at F100 is 0.2 min.
         IO.File.WriteAllLines(IO.Path.Combine(Dir, "inbtime.nc"), {"%", "G01Z0.000F100", "%"})
         FastX = 1000 : FastY = 1000 : FastZ = 1000 : G00Hosei = 1 : G01Hosei = 1
-        Dim shown As New List(Of String)
         Using w As New ModalWatcher, f As FormInsideB = OpenFilled()
-            w.OnModal = Sub(t) shown.AddRange({CType(t, FormNcTime).LblFile.Text, CType(t, FormNcTime).LblTotal.Text})
             f.txtFile.Text = "inbtime.nc" : f.txtZrapid.Text = "20"
-            f.BtnTimeA.PerformClick()
+            Dim shown() As String = TimeShown(w, f.BtnTimeA)
             FastY = 0
             f.BtnTimeA.PerformClick()
             f.Close()
-            Assert.Equal({"inbtime.nc", "0.20 min"}, shown)
+            Assert.Equal({"inbtime.nc", "0.00 min", "0.20 min", "0.20 min"}, shown)
             Assert.Equal("Ther is an Error. and Can't Excecute.", w.Texts.Last())
         End Using
     End Sub
 
     <Fact>
     Public Sub EditButtonsRunTheEditorWithTheFiles()
-        Dim script As String = IO.Path.Combine(Dir, "inbeditor.sh")
-        Dim record As String = IO.Path.Combine(Dir, "inbeditor.out")
-        IO.File.Delete(record)
-        IO.File.WriteAllText(script, "#!/bin/sh" & vbLf & "printf '%s\n' ""$1"" >> """ & record & """" & vbLf)
-        Process.Start("chmod", "+x " & script).WaitForExit()
-        UseEditor = script
         Using f As FormInsideB = OpenFilled()
-            f.btnEdit.PerformClick()
-            f.btnEditC.PerformClick()
+            Assert.Equal({Dir & "\inb.nc", Dir & "\inbc.nc"},
+                         {Edited(f.btnEdit), Edited(f.btnEditC)})
             f.Close()
         End Using
-        For i As Integer = 1 To 50
-            If IO.File.Exists(record) AndAlso IO.File.ReadAllLines(record).Length = 2 Then Exit For
-            Threading.Thread.Sleep(100)
-        Next
-        Assert.Equal({Dir & "\inb.nc", Dir & "\inbc.nc"}, IO.File.ReadAllLines(record).OrderBy(Function(s) s, StringComparer.Ordinal))
     End Sub
 
 End Class

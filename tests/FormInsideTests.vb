@@ -96,38 +96,22 @@ Public Class FormInsideTests
         ' From X0 Y0 at the rapid height 10, a cut to Z0 at F100 takes 0.1 min.
         IO.File.WriteAllLines(IO.Path.Combine(Dir, "instime.nc"), {"G01Z0.000F100"})
         FastX = 1000 : FastY = 1000 : FastZ = 1000 : G00Hosei = 1 : G01Hosei = 1
-        Dim shown As New List(Of String)
         Using w As New ModalWatcher, f As FormInside = OpenFilled()
-            w.OnModal = Sub(t) shown.AddRange({CType(t, FormNcTime).LblFile.Text, CType(t, FormNcTime).LblTotal.Text})
             f.txtFile.Text = "instime.nc"
-            f.BtnTimeA.PerformClick()
+            Dim shown() As String = TimeShown(w, f.BtnTimeA)
             FastX = 0
             f.BtnTimeA.PerformClick()
             f.Close()
-            Assert.Equal({"instime.nc", "0.10 min"}, shown)
+            Assert.Equal({"instime.nc", "0.00 min", "0.10 min", "0.10 min"}, shown)
             Assert.Equal("Ther is an Error. and Can't Excecute.", w.Texts.Last())
         End Using
     End Sub
 
     <Fact>
     Public Sub EditButtonsRunTheEditorWithTheirFiles()
-        Dim script As String = IO.Path.Combine(Dir, "ins-editor.sh")
-        Dim record As String = IO.Path.Combine(Dir, "ins-editor.out")
-        IO.File.WriteAllText(script, "#!/bin/sh" & vbLf & "printf %s ""$1"" > """ & record & """" & vbLf)
-        Process.Start("chmod", "+x " & script).WaitForExit()
-        UseEditor = script
-        Dim edited = Function(b As Button) As String
-                         IO.File.Delete(record)
-                         b.PerformClick()
-                         For i As Integer = 1 To 50
-                             If IO.File.Exists(record) AndAlso IO.File.ReadAllText(record) <> "" Then Exit For
-                             Threading.Thread.Sleep(100)
-                         Next
-                         Return IO.File.ReadAllText(record).Trim()
-                     End Function
         Using f As FormInside = OpenFilled()
             Assert.Equal({Dir & "\ins.nc", Dir & "\insc.nc", Dir & "\insp.nc"},
-                         {edited(f.btnEdit), edited(f.btnEditC), edited(f.btnEditS)})
+                         {Edited(f.btnEdit), Edited(f.btnEditC), Edited(f.btnEditS)})
             f.Close()
         End Using
     End Sub

@@ -81,12 +81,9 @@ Public Class FormRadiusTests
         IO.File.WriteAllLines(IO.Path.Combine(Dir, "time.nc"),
                               {"%", "G90G92X0Y0Z10.000", "F100", "M03", "G00X30.000Y40.000", "G01Z0.000", "G01X0Y0F200", "M02", "%"})
         FastX = 1000 : FastY = 1000 : FastZ = 1000 : G00Hosei = 2 : G01Hosei = 1
-        Dim shown As New List(Of String)
         Using w As New ModalWatcher, f As FormRadius = OpenFilled()
-            w.OnModal = Sub(t) shown.AddRange({CType(t, FormNcTime).LblFile.Text, CType(t, FormNcTime).LblRapid.Text,
-                                              CType(t, FormNcTime).LblCut.Text, CType(t, FormNcTime).LblTotal.Text})
             f.txtFile.Text = "time.nc"
-            f.BtnTimeA.PerformClick()
+            Dim shown() As String = TimeShown(w, f.BtnTimeA)
             FastY = 0
             f.BtnTimeA.PerformClick()
             f.Close()
@@ -97,21 +94,11 @@ Public Class FormRadiusTests
 
     <Fact>
     Public Sub EditButtonRunsTheEditorWithTheFile()
-        Dim script As String = IO.Path.Combine(Dir, "editor.sh")
-        Dim record As String = IO.Path.Combine(Dir, "editor.out")
-        IO.File.Delete(record)
-        IO.File.WriteAllText(script, "#!/bin/sh" & vbLf & "printf %s ""$1"" > """ & record & """" & vbLf)
-        Process.Start("chmod", "+x " & script).WaitForExit()
-        UseEditor = script
         Using f As FormRadius = OpenFilled()
-            f.btnEdit.PerformClick()
+            Assert.Equal({Dir & "\rad.nc"},
+                         {Edited(f.btnEdit)})
             f.Close()
         End Using
-        For i As Integer = 1 To 50
-            If IO.File.Exists(record) AndAlso IO.File.ReadAllText(record) <> "" Then Exit For
-            Threading.Thread.Sleep(100)
-        Next
-        Assert.Equal(Dir & "\rad.nc", IO.File.ReadAllText(record).Trim())
     End Sub
 
 End Class
