@@ -111,6 +111,7 @@ Partial Class FormNcTime
         '
         Me.AutoScaleDimensions = New System.Drawing.SizeF(6.0!, 12.0!)
         Me.AutoScaleMode = System.Windows.Forms.AutoScaleMode.Font
+        Me.BackColor = System.Drawing.Color.NavajoWhite
         Me.CancelButton = Me.btnClose
         Me.ClientSize = New System.Drawing.Size(310, 195)
         Me.Controls.Add(Me.Label1)

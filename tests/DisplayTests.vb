@@ -32,6 +32,12 @@ Public Class DisplayTests
         Assert.Equal(1, ncplot1(WriteNc("word.nc", "G90G92X0Y0Z10.000", "G01X1.000Q2")))
     End Sub
 
+    <Fact>
+    Public Sub GetNcTimeReturns1ForACutWithNoFeed()
+        FastX = 1000 : FastY = 1000 : FastZ = 1000 : Pmd(3) = 10
+        Assert.Equal(1, GetNcTime(WriteNc("nofeed.nc", "G90G92X0Y0Z10.000", "G01Z0.000")))
+    End Sub
+
     Private Shared Function CyanPixels(pb As PictureBox) As Integer
         Using bmp As New Bitmap(pb.Width, pb.Height)
             pb.DrawToBitmap(bmp, New Rectangle(0, 0, pb.Width, pb.Height))
