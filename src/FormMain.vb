@@ -3,6 +3,8 @@ Imports System.IO
 
 Public Class FormMain
     Dim objMutex As System.Threading.Mutex
+    ' True in a copy refused at start, which leaves the settings to the running copy.
+    Dim Refused As Boolean
 
     Private Sub btnEnd_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnEnd.Click
 
@@ -146,6 +148,11 @@ Public Class FormMain
     Private Sub FormMain_FormClosing(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
         Dim fp As StreamWriter
 
+        If Refused Then
+            objMutex.Close()
+            Exit Sub
+        End If
+
         'パラメータの書込み
         fp = New StreamWriter(Curdr & "\Parameter.ini")
         ' The line order of Parameter.ini is fixed. FormMain_Load reads it back in the same order,
@@ -163,7 +170,7 @@ Public Class FormMain
     End Sub
 
     Private Sub FormMain_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
-        Dim fp As StreamReader
+        Dim fp As StreamReader = Nothing
         Dim L1, L2 As String
 
 
@@ -181,7 +188,9 @@ Public Class FormMain
                 '日本語表示
                 MessageBox.Show("すでにアプリケーションが起動しています。")
             End If
+            Refused = True
             Me.Close()
+            Exit Sub
 
         End If
 
@@ -260,6 +269,8 @@ Public Class FormMain
             Call Hyoji()
 
         Catch ex As Exception
+            ' Closes the reader a failed conversion left open, so the close can write the file.
+            If fp IsNot Nothing Then fp.Close()
             ' One message covers both files because a single Try surrounds both reads.
             MsgBox(Curdr & "\Language.iniまたは、Parameter.iniファイルが読めません。" & Chr(13) & Chr(10) & ex.Message)
         End Try

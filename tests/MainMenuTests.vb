@@ -39,6 +39,19 @@ Public Class MainMenuTests
     End Sub
 
     <Fact>
+    Public Sub BadParameterIniIsReportedAndWrittenAgainOnClose()
+        Dim param As String = IO.Path.Combine(Dir, "Parameter.ini")
+        IO.File.WriteAllLines(param, {"vi", "", "200", "300", "1.5", "2.5"})
+        FastX = 0 : FastY = 0 : FastZ = 0 : G00Hosei = 0 : G01Hosei = 0
+        Using w As New ModalWatcher
+            Dim f As FormMain = OpenMenu("ENGLISH")
+            Assert.Contains("Parameter.ini", w.Texts.Single())
+            CloseMenu(f)
+        End Using
+        Assert.Equal({"vi", "0", "0", "0", "0", "0"}, IO.File.ReadAllLines(param))
+    End Sub
+
+    <Fact>
     Public Sub LanguageButtonSwitchesTheLabels()
         Dim f As FormMain = OpenMenu("JAPANESE")
         Assert.True(f.btnEnglish.Visible)
@@ -79,6 +92,8 @@ Public Class MainMenuTests
         other.Start()
         taken.WaitOne()
         English = True
+        Dim param As String = IO.Path.Combine(Dir, "Parameter.ini")
+        IO.File.Delete(param)
         Using w As New ModalWatcher
             Dim f As New FormMain
             f.Show()
@@ -88,6 +103,8 @@ Public Class MainMenuTests
         End Using
         done.Set()
         other.Join()
+        ' The copy that was refused keeps its hands off the settings.
+        Assert.False(IO.File.Exists(param))
     End Sub
 
     <Fact>
