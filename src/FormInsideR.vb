@@ -153,6 +153,7 @@ Partial Public Class FormInsideR
         Dim i, j, k, jj, all2, all3 As Integer
         Dim OrgR2, NewR2, OrgY, NewY As Double
         Dim Angle, Pai2, CosA, SinA As Double
+        Dim Sw As System.IO.StreamWriter = Nothing
         Try
             If analysis() = False Then Exit Sub
             ' If either output file already exists, one prompt covers both files.
@@ -168,7 +169,7 @@ Partial Public Class FormInsideR
                 End If
             End If
             '=====================================================================
-            Dim Sw As New System.IO.StreamWriter(FilePath)
+            Sw = New System.IO.StreamWriter(FilePath)
             Sw.WriteLine("%")
             Sw.WriteLine("(U SLOT BALL)")
             Sw.WriteLine("(BALL " & Format(CutterD, "0.00") & " PAI " & Format(NokosiRyo, "0.00") & " REMAINDER)")
@@ -523,6 +524,7 @@ Partial Public Class FormInsideR
                 MessageBox.Show("完了！", "確認")
             End If
         Catch ex As Exception
+            If Sw IsNot Nothing Then Sw.Close()
             MsgBox(ex.Message)
         End Try
     End Sub
@@ -620,10 +622,11 @@ Partial Public Class FormInsideR
                 End If
                 Sr.Close()
             End If
-            ' CInt rounds first, so a centre height of 0.4 counts as not above zero. This line
-            ' shares the Try with the file read, so a failure here or earlier skips the English
-            ' relabelling below.
-            If CInt(txtCenZ.Text) > 0 Then
+            ' CInt rounds first, so a centre height of 0.4 counts as not above zero, as does a blank
+            ' or non-numeric one, which a first start without RMenInsideR.ini leaves. This line
+            ' shares the Try with the file read, so a failed read skips the English relabelling
+            ' below.
+            If IsNumeric(txtCenZ.Text) AndAlso CInt(txtCenZ.Text) > 0 Then
                 Me.PictureBox1.Image = My.Resources.UslotBall2
             Else
                 Me.PictureBox1.Image = My.Resources.Uslotball1
@@ -681,7 +684,12 @@ Partial Public Class FormInsideR
         Dim fgraph As New FormGraphUmizo
 
         ' analysis refreshes FilePath from the form before the existence check.
-        If (analysis() = False) Then Exit Sub
+        Try
+            If (analysis() = False) Then Exit Sub
+        Catch ex As Exception
+            MsgBox(ex.Message)
+            Exit Sub
+        End Try
         If (System.IO.File.Exists(FilePath) = False) Then
             If English = True Then
                 MessageBox.Show("There is no NC file.", "Confirmation")
@@ -704,7 +712,12 @@ Partial Public Class FormInsideR
     Private Sub BtnDispCheck_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles BtnDispCheck.Click
         Dim fgraph As New FormGraphUmizo
 
-        If (analysis() = False) Then Exit Sub
+        Try
+            If (analysis() = False) Then Exit Sub
+        Catch ex As Exception
+            MsgBox(ex.Message)
+            Exit Sub
+        End Try
         If (System.IO.File.Exists(FilePath2) = False) Then
             If English = True Then
                 MessageBox.Show("There is no Check NC file.", "Confirmation")
@@ -755,7 +768,12 @@ Partial Public Class FormInsideR
     Private Sub BtnTimeA_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles BtnTimeA.Click
         Dim FormNcTime1 As New FormNcTime
 
-        If (analysis() = False) Then Exit Sub
+        Try
+            If (analysis() = False) Then Exit Sub
+        Catch ex As Exception
+            MsgBox(ex.Message)
+            Exit Sub
+        End Try
         If (System.IO.File.Exists(FilePath) = False) Then
             If English = True Then
                 MessageBox.Show("There is no NC file.", "Confirmation")
@@ -779,7 +797,7 @@ Partial Public Class FormInsideR
     End Sub
 
     Private Sub txtCenZ_LostFocus(ByVal sender As Object, ByVal e As System.EventArgs) Handles txtCenZ.LostFocus
-        If CInt(txtCenZ.Text) > 0 Then
+        If IsNumeric(txtCenZ.Text) AndAlso CInt(txtCenZ.Text) > 0 Then
             Me.PictureBox1.Image = My.Resources.UslotBall2
         Else
             Me.PictureBox1.Image = My.Resources.Uslotball1

@@ -5,8 +5,7 @@ Public Class FormInsideRTests
     Private Shared ReadOnly Dir As String = Application.StartupPath
 
     ''' <summary>
-    ''' Opens the editor, as the main menu does after the licence check, and fills its fields. Open it
-    ''' under a ModalWatcher: without RMenInsideR.ini, Load shows an error for the blank centre height.
+    ''' Opens the editor, as the main menu does after the licence check, and fills its fields.
     ''' </summary>
     Private Shared Function OpenFilled() As FormInsideR
         English = True
@@ -89,6 +88,14 @@ Public Class FormInsideRTests
             .GetField("resourceMan", BindingFlags.NonPublic Or BindingFlags.Static)
         man.SetValue(Nothing, New NamedImages)
         Try
+            ' On first use, with no RMenInsideR.ini, the centre height is blank.
+            IO.File.Delete(IO.Path.Combine(Dir, "RMenInsideR.ini"))
+            Using w As New ModalWatcher, f As New FormInsideR
+                f.Show()
+                Assert.Empty(w.Texts)
+                Assert.Equal({"Uslotball1", "U SLOT BALL TOOL"}, {f.PictureBox1.Image.Tag, f.Text})
+                f.Close()
+            End Using
             Using w As New ModalWatcher, f As FormInsideR = OpenFilled()
                 f.txtCenZ.Text = "5"
                 f.Close()
@@ -98,6 +105,10 @@ Public Class FormInsideRTests
                 Assert.Equal("UslotBall2", f.PictureBox1.Image.Tag)
                 f.txtCenZ.Focus()
                 f.txtCenZ.Text = "0"
+                f.txtRad.Focus()
+                Assert.Equal("Uslotball1", f.PictureBox1.Image.Tag)
+                f.txtCenZ.Focus()
+                f.txtCenZ.Text = ""
                 f.txtRad.Focus()
                 Assert.Equal("Uslotball1", f.PictureBox1.Image.Tag)
                 f.Close()
@@ -139,6 +150,15 @@ Public Class FormInsideRTests
         Using w As New ModalWatcher, f As FormInsideR = OpenFilled()
             Assert.Equal({Dir & "\inr.nc", Dir & "\inrc.nc"},
                          {Edited(f.btnEdit), Edited(f.btnEditC)})
+            f.Close()
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub NonNumericFieldGivesAMessageOnDisplayAndTime()
+        Using w As New ModalWatcher, f As FormInsideR = OpenFilled()
+            f.txtDia.Text = "6mm"
+            EachShowsTheConversionError(w, f.BtnDisp, f.BtnDispCheck, f.BtnTimeA)
             f.Close()
         End Using
     End Sub
