@@ -136,8 +136,9 @@ Public Class FormBall
         ' Round to a whole number of passes over the quarter circle, then recompute the step so
         ' exactly nx steps make 90 degrees. For example, LengX 5 and pitch 0.5 give 0.1 rad,
         ' pi/0.2 = 15.71, so nx = 16 and the step becomes pi/32 = 0.0982 rad. CInt rounds halves
-        ' to even.
+        ' to even. A pitch longer than the quarter circle still gets one pass.
         nx = CInt(pai / (2 * AngR))  ''//Ｒ面１周の横切込数
+        If nx = 0 Then nx = 1
         AngR = pai / (2 * nx)
 
         SinG = Math.Sin(AngR)
@@ -494,9 +495,14 @@ Public Class FormBall
     Private Sub BtnDisp_Click(sender As Object, e As EventArgs) Handles BtnDisp.Click
         Dim form As New FormGraphMentori
         ''//-------------------------------------------------------アナライズ
-        If Not analysis() Then
+        Try
+            If Not analysis() Then
+                Exit Sub
+            End If
+        Catch ex As Exception
+            MsgBox(ex.Message)
             Exit Sub
-        End If
+        End Try
         ''//ファイル存在チェック
         If System.IO.File.Exists(FilePath) = False Then
             If English Then
@@ -528,9 +534,14 @@ Public Class FormBall
     Private Sub BtnDispCheck_Click(sender As Object, e As EventArgs) Handles BtnDispCheck.Click
         Dim form As New FormGraphMentori
         ''//-------------------------------------------------------アナライズ
-        If Not analysis() Then
+        Try
+            If Not analysis() Then
+                Exit Sub
+            End If
+        Catch ex As Exception
+            MsgBox(ex.Message)
             Exit Sub
-        End If
+        End Try
         ''//ファイル存在チェック
         If System.IO.File.Exists(FilePath2) = False Then
             If English Then
@@ -603,9 +614,14 @@ Public Class FormBall
     ''//--------------------------------------------------------------------- 
     Private Sub BtnTimeA_Click(sender As Object, e As EventArgs) Handles BtnTimeA.Click
         Dim form As New FormNcTime
-        If Not analysis() Then
+        Try
+            If Not analysis() Then
+                Exit Sub
+            End If
+        Catch ex As Exception
+            MsgBox(ex.Message)
             Exit Sub
-        End If
+        End Try
 
         ''//ファイル存在チェック
         If System.IO.File.Exists(FilePath) = False Then

@@ -27,8 +27,8 @@ Partial Public Class FormInside
             Return False
         End If
 
-        ' Non-numeric text makes CDbl throw. In btnExe_Click the Try block catches it and shows
-        ' the message.
+        ' Non-numeric text makes CDbl throw. The Try blocks of btnExe_Click and of the display and
+        ' time buttons catch it and show the message.
         CutterD = CDbl(txtDia.Text)      '工具径（実行）定数
         If CutterD <= 0 Then
             If English Then
@@ -125,8 +125,7 @@ Partial Public Class FormInside
         End If
 
         Depth = CDbl(txtDepth.Text)              '深さ(実行)定数
-        ' Only a negative depth is rejected; zero passes.
-        If Depth < 0 Then
+        If Depth <= 0 Then
             If English Then
                 MsgBox("Cutting Depth of Material is 0 or Minus Value.", MsgBoxStyle.OkOnly, "Error!")
             Else
@@ -189,6 +188,7 @@ Partial Public Class FormInside
         Dim Y, Z, X, DD, X2, Xn, Zn, N1, N2, RR, Zu, R, Rcen, Xhosei As Double
         Dim i, k, xr, zr, Rkiri, j As Integer
         Dim zm(6) As Double
+        Dim sw As StreamWriter = Nothing
         Try
             If Not analysis() Then Exit Sub                     '入力内容チェック
 
@@ -205,7 +205,7 @@ Partial Public Class FormInside
                 End If
             End If
 
-            Dim sw As StreamWriter = New StreamWriter(FilePath)
+            sw = New StreamWriter(FilePath)
             ' Tool-centre offset from the wall: the tool radius plus the remainder to leave.
             Y = CutR2 + NokosiRyo                                       'Ｙ軸開始位置
             ' Tool corner radius grown by the remainder. The arc sections offset by this amount.
@@ -216,7 +216,7 @@ Partial Public Class FormInside
             ' > 0 means an arc exists. Example: Depth 10, CornerRad 5, Corner 2 gives Zu 7, R 5.
             ' Depth 3, CornerRad 5, Corner 1 gives Zu 0, R 4. When the tool corner is at least the
             ' workpiece corner, only a vertical cut to Depth - NokosiRyo is made.
-            If Depth >= CornerRad Then
+            If Depth >= CornerRad Or Corner >= CornerRad Then
                 If Corner >= CornerRad Then
                     Zu = Depth - NokosiRyo
                     R = 0
@@ -259,7 +259,7 @@ Partial Public Class FormInside
                 ' Horizontal inset of the grown tool corner one Z step below its top. N1 is the
                 ' first X line the passes start from.
                 Zn = DD - Zkirikomi
-                Xn = DD - Math.Sqrt(DD * DD - Zn * Zn)
+                Xn = DD - Math.Sqrt(Math.Max(DD * DD - Zn * Zn, 0))
                 N1 = Y - Xn
                 X = Y - XHaba
                 N2 = N1 - X
@@ -345,7 +345,7 @@ Rouha2:
                 ' Same inset as the vertical cut, but taken at one R pitch. N1 is recomputed here,
                 ' and later code reuses this value.
                 Zn = DD - Rpitch
-                Xn = DD - Math.Sqrt(DD * DD - Zn * Zn)
+                Xn = DD - Math.Sqrt(Math.Max(DD * DD - Zn * Zn, 0))
                 N1 = Y - Xn
                 ' Rcen is the radius of the arc the tool-corner centre follows round the workpiece
                 ' corner. Steps are equal in Z (RR), not in angle. Example: Rcen 3 and Rpitch 0.5
@@ -482,7 +482,8 @@ Rouha2:
                 ' Extra single passes near the bottom of the arc, at 0.1, 0.2, 0.3, 0.5, 0.75 and
                 ' 1.5 pitches above its lowest point. Equal vertical steps give the widest
                 ' horizontal gaps there, because Xn = Sqrt(1 - Zn*Zn) changes fastest as Zn nears
-                ' -1. Each pass is cut one way whatever the way setting is.
+                ' -1. Each pass is cut one way whatever the way setting is. A level above the top
+                ' of a short arc is not on it, and the passes stop there.
                 zm(1) = Rpitch * 0.1 - Rcen
                 zm(2) = Rpitch * 0.2 - Rcen
                 zm(3) = Rpitch * 0.3 - Rcen
@@ -491,6 +492,7 @@ Rouha2:
                 zm(6) = Rpitch * 1.5 - Rcen
                 For i = 1 To 6
                     RR = zm(i)                                      '半径算出用Ｒ方向距離
+                    If RR > 0 Then Exit For
                     Zn = RR / Rcen                                      '本直線の角度について(sinθ)
                     Xn = Math.Sqrt(1 - Zn * Zn)                         'cosθ
                     X = CornerRad - XHaba - Rcen * Xn + Xhosei     'Ｘ軸加工位置
@@ -530,8 +532,9 @@ Rouha2:
 
 
             ' N1 is not recomputed here. It holds the value from the last section of the main
-            ' program, so this file must be written after the main one.
-            X = CornerRad - XHaba + Xhosei
+            ' program, so this file must be written after the main one. A tool corner larger than
+            ' the workpiece corner keeps its own corner off the wall.
+            X = Acorner - XHaba + Xhosei
             ' The floor pass goes to the full depth with no remainder, across the flat bottom
             ' width.
             Z = -Depth
@@ -612,7 +615,7 @@ Rouha2:
             If Zu > 0 Then
                 sw.WriteLine("( ----------------- VERTICAL CUT ------------------ )")
                 Zn = DD - Zkirikomi
-                Xn = DD - Math.Sqrt(DD * DD - Zn * Zn)
+                Xn = DD - Math.Sqrt(Math.Max(DD * DD - Zn * Zn, 0))
                 N1 = Y - Xn
                 X = Y - XHaba
                 N2 = N1 - X
@@ -689,7 +692,7 @@ Rouha1_2:
             If R > 0 Then
                 sw.WriteLine("( ----------------- R CUT ------------------ )")
                 Zn = DD - Rpitch
-                Xn = DD - Math.Sqrt(DD * DD - Zn * Zn)
+                Xn = DD - Math.Sqrt(Math.Max(DD * DD - Zn * Zn, 0))
                 N1 = Y - Xn
                 Rcen = CornerRad - DD
                 If Zu = 0 Then
@@ -800,6 +803,7 @@ Rouha1_2:
             End If
 
         Catch ex As Exception
+            If sw IsNot Nothing Then sw.Close()
             MsgBox(ex.Message)
         End Try
 
@@ -977,7 +981,12 @@ Rouha1_2:
         Dim dlg As New FormGraphMenInside
         ' The check refreshes FilePath and the globals that the plot reads. A return of 1 from
         ' ncplot2 is treated as an error.
-        If Not analysis() Then Exit Sub
+        Try
+            If Not analysis() Then Exit Sub
+        Catch ex As Exception
+            MsgBox(ex.Message)
+            Exit Sub
+        End Try
         If File.Exists(FilePath) = False Then
             If English Then
                 MessageBox.Show("There is no NC file.", "Confirmation")
@@ -1000,7 +1009,12 @@ Rouha1_2:
 #Region " BtnDispCheck_Click ()事前チェックＮＣ表示 "
     Private Sub BtnDispCheck_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles BtnDispCheck.Click
         Dim dlg As New FormGraphMenInside
-        If Not analysis() Then Exit Sub
+        Try
+            If Not analysis() Then Exit Sub
+        Catch ex As Exception
+            MsgBox(ex.Message)
+            Exit Sub
+        End Try
         If File.Exists(FilePath2) = False Then
             If English Then
                 MessageBox.Show("There is no Check NC file.", "Confirmation")
@@ -1023,7 +1037,12 @@ Rouha1_2:
 #Region " btnDispS_Click ()"
     Private Sub btnDispS_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnDispS.Click
         Dim dlg As New FormGraphMenInside
-        If Not analysis() Then Exit Sub
+        Try
+            If Not analysis() Then Exit Sub
+        Catch ex As Exception
+            MsgBox(ex.Message)
+            Exit Sub
+        End Try
         If File.Exists(FilePath3) = False Then
             If English Then
                 MessageBox.Show("There is no Base Plane Finish NC file.", "Confirmation")
@@ -1092,7 +1111,12 @@ Rouha1_2:
 #Region " BtnTimeA_Click () "
     Private Sub BtnTimeA_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles BtnTimeA.Click
         Dim dlg As New FormNcTime
-        If Not analysis() Then Exit Sub
+        Try
+            If Not analysis() Then Exit Sub
+        Catch ex As Exception
+            MsgBox(ex.Message)
+            Exit Sub
+        End Try
         If File.Exists(FilePath) = False Then
             If English Then
                 MessageBox.Show("There is no NC file.", "Confirmation")

@@ -151,7 +151,7 @@ Public Class FormInside2
         End If
 
         Depth = CDbl(txtDepth.Text)
-        If Depth < 0 Then
+        If Depth <= 0 Then
             If English = True Then
                 MsgBox("Cutting Depth of Material is 0 or Minus Value.", , "Error!")
             Else
@@ -255,6 +255,7 @@ Public Class FormInside2
         ' width on a wide span) throws and ends up in the Catch below.
         Dim XA(20) As Double
         Dim YFeed As Double
+        Dim writer As StreamWriter = Nothing
         Try
 
             If Not analysis() Then
@@ -279,7 +280,6 @@ Public Class FormInside2
 
             Dim lastx As Double
             Dim thisx0 As Double
-            Dim writer As StreamWriter
 
             writer = New StreamWriter(FilePath)
 
@@ -295,7 +295,7 @@ Public Class FormInside2
             ' Splits the depth into a straight wall (Zvert) and a radiused part (Xrad > 0). If the
             ' tool's corner R already covers the inside radius, there is no R cut. If the inside
             ' radius is deeper than the groove, there may be no wall at all.
-            If Depth >= CornerRad Then
+            If Depth >= CornerRad Or Corner >= CornerRad Then
                 If Corner >= CornerRad Then
                     Zvert = Depth - NokosiRyo
                     Xrad = 0
@@ -614,7 +614,7 @@ Public Class FormInside2
 
                 writer.WriteLine("( ----------------- R REVISION ----------------- )")
                 ' Six extra levels just above the arc bottom, at 0.1, 0.2, 0.3, 0.5, 0.75 and 1.5
-                ' pitches up, cut in rising order.
+                ' pitches up, cut in rising order, up to the top of the arc.
                 X(1) = (Rpitch * 0.1) - SA
                 X(2) = (Rpitch * 0.2) - SA
                 X(3) = (Rpitch * 0.3) - SA
@@ -624,6 +624,7 @@ Public Class FormInside2
 
                 For F = 1 To 6
                     DZ = X(F)
+                    If DZ > 0 Then Exit For
                     x0 = DZ / SA
 
                     j1 = Math.Sqrt(1 - x0 * x0)
@@ -672,8 +673,9 @@ Public Class FormInside2
             writer.Close()
 
 
-            ' Floor-finish program. It uses x1 and ak00 as the main program left them, giving the
-            ' same X extent as the R cut's bottom level.
+            ' Floor-finish program. It uses x1 as the main program left it and the half-width, giving
+            ' the same X extent as the R cut's bottom level. Acorner keeps a tool corner larger than
+            ' the inside radius off the walls.
             writer = New StreamWriter(FilePath3)
             writer.WriteLine("%")
             writer.WriteLine("(BOTH SIDE INNER CUT -- BASE PLANE FINISH)")
@@ -690,7 +692,8 @@ Public Class FormInside2
             writer.WriteLine("F" + Format(Feed, "0"))
             writer.WriteLine("M03")
 
-            lastx = CornerRad - ak00 + x1
+            ak00 = XHaba / 2.0
+            lastx = Acorner - ak00 + x1
 
             ak0 = -lastx
             ' Full depth with no remainder: this single layer takes off the stock the main program
@@ -1018,6 +1021,7 @@ Public Class FormInside2
             End If
 
         Catch ex As Exception
+            If writer IsNot Nothing Then writer.Close()
             ' Any conversion or file error ends generation here with only the message shown. Files
             ' already written stay as they are.
             MsgBox(ex.Message)
@@ -1190,9 +1194,14 @@ Public Class FormInside2
         Dim F2 As New FormGraphMenInside2
         ' analysis() runs first so the plot uses paths and values from the current text boxes. Any
         ' invalid field blocks the display.
-        If Not analysis() Then
+        Try
+            If Not analysis() Then
+                Exit Sub
+            End If
+        Catch ex As Exception
+            MsgBox(ex.Message)
             Exit Sub
-        End If
+        End Try
         If Not File.Exists(FilePath) Then
             If English = True Then
                 MessageBox.Show("There is no NC file.", "Confirmation")
@@ -1216,9 +1225,14 @@ Public Class FormInside2
 
     Private Sub BtnDispCheck_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles BtnDispCheck.Click
         Dim F2 As New FormGraphMenInside2
-        If Not analysis() Then
+        Try
+            If Not analysis() Then
+                Exit Sub
+            End If
+        Catch ex As Exception
+            MsgBox(ex.Message)
             Exit Sub
-        End If
+        End Try
         If Not File.Exists(FilePath2) Then
             If English = True Then
                 MessageBox.Show("There is no Check NC file.", "Confirmation")
@@ -1242,9 +1256,14 @@ Public Class FormInside2
 
     Private Sub btnDispS_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnDispS.Click
         Dim F2 As New FormGraphMenInside2
-        If Not analysis() Then
+        Try
+            If Not analysis() Then
+                Exit Sub
+            End If
+        Catch ex As Exception
+            MsgBox(ex.Message)
             Exit Sub
-        End If
+        End Try
         If Not File.Exists(FilePath3) Then
             If English = True Then
                 MessageBox.Show("There is no Base Plane Finish NC file.", "Confirmation")
@@ -1312,9 +1331,14 @@ Public Class FormInside2
 
     Private Sub BtnTimeA_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles BtnTimeA.Click
         Dim F3 As New FormNcTime
-        If Not analysis() Then
+        Try
+            If Not analysis() Then
+                Exit Sub
+            End If
+        Catch ex As Exception
+            MsgBox(ex.Message)
             Exit Sub
-        End If
+        End Try
         If Not File.Exists(FilePath) Then
             If English = True Then
                 MessageBox.Show("There is no NC file.", "Confirmation")

@@ -88,8 +88,7 @@ Public Class FormInside2B
             Return False
         End If
         Depth = CDbl(txtDepth.Text)
-        ' Zero depth is accepted here. Only negative values are rejected.
-        If Depth < 0 Then
+        If Depth <= 0 Then
             If English Then
                 MsgBox("Cutting Depth of Material is 0 or Minus Value.", 0, "Error!")
             Else
@@ -170,6 +169,7 @@ Public Class FormInside2B
         Dim X, Z1, Zmax, rc, cosA, sinA, px, py, pyn, pzn, RMen, Vdepth, CutR As Double
         Dim ju, k, ns, CutS, Yju, jn, r As Integer
 
+        Dim sw As StreamWriter = Nothing
         Try
             If analysis() = False Then
                 Exit Sub
@@ -189,7 +189,7 @@ Public Class FormInside2B
                 End If
             End If
 
-            Dim sw As New StreamWriter(FilePath)
+            sw = New StreamWriter(FilePath)
             CutterR = CutR2 + NokosiRyo
 
             ' Three depth cases. Depth ≥ CornerRad leaves a straight wall above the arc. Depth
@@ -539,6 +539,7 @@ Public Class FormInside2B
                 MessageBox.Show("完了！", "確認")
             End If
         Catch ex As Exception
+            If sw IsNot Nothing Then sw.Close()
             Call MsgBox(ex.Message)
         End Try
     End Sub
@@ -699,9 +700,14 @@ Public Class FormInside2B
         Dim Frm As New FormGraphMenInside2          'オブジェクト変数の宣言と代入
         ' analysis runs first only to refresh FilePath and the shared values. The plot shows the
         ' file already on disk and does not regenerate it.
-        If analysis() = False Then
+        Try
+            If analysis() = False Then
+                Exit Sub
+            End If
+        Catch ex As Exception
+            MsgBox(ex.Message)
             Exit Sub
-        End If
+        End Try
         If File.Exists(FilePath) = False Then
             If English Then
                 MessageBox.Show("There is no NC file.", "Confirmation")
@@ -726,9 +732,14 @@ Public Class FormInside2B
 #Region " Ｂｕｔｔｏｎ_Ｃｌｉｃｋ 『チェック表示』 "
     Private Sub BtnDispCheck_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles BtnDispCheck.Click
         Dim Frm As New FormGraphMenInside2          'オブジェクト変数の宣言と代入
-        If analysis() = False Then
+        Try
+            If analysis() = False Then
+                Exit Sub
+            End If
+        Catch ex As Exception
+            MsgBox(ex.Message)
             Exit Sub
-        End If
+        End Try
         If File.Exists(FilePath2) = False Then
             If English Then
                 MessageBox.Show("There is no Check NC file.", "Confirmation")
@@ -789,9 +800,14 @@ Public Class FormInside2B
 #Region " Ｂｕｔｔｏｎ_Ｃｌｉｃｋ 『時間計算』 "
     Private Sub BtnTimeA_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles BtnTimeA.Click
         Dim Frm As New FormNcTime          'オブジェクト変数の宣言と代入
-        If analysis() = False Then
+        Try
+            If analysis() = False Then
+                Exit Sub
+            End If
+        Catch ex As Exception
+            MsgBox(ex.Message)
             Exit Sub
-        End If
+        End Try
         If File.Exists(FilePath) = False Then
             If English Then
                 MessageBox.Show("There is no NC file.", "Confirmation")

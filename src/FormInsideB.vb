@@ -12,7 +12,7 @@ Public Class FormInsideB
     ''' <summary>
     ''' Validates the inputs and fills the shared globals, returning False after the first error
     ''' message. Non-numeric text is not caught here: CDbl/CInt raise an exception, which btnExe
-    ''' catches in its Try.
+    ''' and the display and time buttons catch in their Try.
     ''' </summary>
     Private Function analysis()
 
@@ -98,9 +98,8 @@ Public Class FormInsideB
             analysis = False
             Exit Function
         End If
-        ' Zero passes this check; only a negative depth is refused.
         Depth = CDbl(txtDepth.Text)
-        If Depth < 0 Then
+        If Depth <= 0 Then
             If English Then
                 MsgBox("Cutting Depth of Material is 0 or Minus Value.", 0, "Error!")
             Else
@@ -179,6 +178,7 @@ Public Class FormInsideB
         Dim y, nc, ia, code, nx2 As Integer
         Dim ax, az, iar, ib As Double
 
+        Dim sw As System.IO.StreamWriter = Nothing
         Try
             If Not analysis() Then
                 Exit Sub
@@ -195,7 +195,7 @@ Public Class FormInsideB
                     End If
                 End If
             End If
-            Dim sw As New System.IO.StreamWriter(FilePath)
+            sw = New System.IO.StreamWriter(FilePath)
 
             '縦切エリア幅
             i = CutR2 + NokosiRyo
@@ -514,6 +514,7 @@ Public Class FormInsideB
             End If
 
         Catch ex As Exception
+            If sw IsNot Nothing Then sw.Close()
             MsgBox(ex.Message)
 
         End Try
@@ -678,9 +679,14 @@ Public Class FormInsideB
     Private Sub BtnDisp_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles BtnDisp.Click
         Dim form2 As New FormGraphMenInside
 
-        If Not analysis() Then
+        Try
+            If Not analysis() Then
+                Exit Sub
+            End If
+        Catch ex As Exception
+            MsgBox(ex.Message)
             Exit Sub
-        End If
+        End Try
         If IO.File.Exists(FilePath) = False Then
             If English Then
                 MessageBox.Show("There is no NC file.", "Confirmation")
@@ -707,9 +713,14 @@ Public Class FormInsideB
     Private Sub BtnDispCheck_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles BtnDispCheck.Click
         Dim form2 As New FormGraphMenInside
 
-        If Not analysis() Then
+        Try
+            If Not analysis() Then
+                Exit Sub
+            End If
+        Catch ex As Exception
+            MsgBox(ex.Message)
             Exit Sub
-        End If
+        End Try
         If IO.File.Exists(FilePath2) = False Then
             If English Then
                 MessageBox.Show("There is no Check NC file.", "Confirmation")
@@ -766,9 +777,14 @@ Public Class FormInsideB
     Private Sub BtnTimeA_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles BtnTimeA.Click
         Dim form2 As New FormNcTime
 
-        If Not analysis() Then
+        Try
+            If Not analysis() Then
+                Exit Sub
+            End If
+        Catch ex As Exception
+            MsgBox(ex.Message)
             Exit Sub
-        End If
+        End Try
         If IO.File.Exists(FilePath) = False Then
             If English Then
                 MessageBox.Show("There is no NC file.", "Confirmation")

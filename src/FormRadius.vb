@@ -636,7 +636,12 @@ Public Class FormRadius
         Dim fg As New FormGraphMentori
         ' Viewing also needs analysis to pass because it rebuilds FilePath, so a blank field
         ' blocks display of an existing file. A result of 1 from ncplot2 is treated as failure.
-        If Not analysis() Then Exit Sub
+        Try
+            If Not analysis() Then Exit Sub
+        Catch ex As Exception
+            MsgBox(ex.Message)
+            Exit Sub
+        End Try
         If Not (System.IO.File.Exists(FilePath)) Then
             If English Then
                 MessageBox.Show("There is no NC file.", "Confirmation")
@@ -658,7 +663,12 @@ Public Class FormRadius
 
     Private Sub BtnDispCheck_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles BtnDispCheck.Click
         Dim fg As New FormGraphMentori
-        If Not analysis() Then Exit Sub
+        Try
+            If Not analysis() Then Exit Sub
+        Catch ex As Exception
+            MsgBox(ex.Message)
+            Exit Sub
+        End Try
         If Not (System.IO.File.Exists(FilePath2)) Then
             If English Then
                 MessageBox.Show("There is no Check NC file.", "Confirmation")
@@ -705,7 +715,12 @@ Public Class FormRadius
     End Sub
     Private Sub BtnTimeA_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles BtnTimeA.Click
         Dim f As New FormNcTime
-        If Not analysis() Then Exit Sub
+        Try
+            If Not analysis() Then Exit Sub
+        Catch ex As Exception
+            MsgBox(ex.Message)
+            Exit Sub
+        End Try
         If Not (System.IO.File.Exists(FilePath)) Then
             If English Then
                 MessageBox.Show("There is no NC file.", "Confirmation")

@@ -30,4 +30,16 @@ Public Module EditorButtons
         Return shown
     End Function
 
+    ''' <summary>
+    ''' Clicks each display or time button b while a numeric field holds "6mm", and checks that each
+    ''' shows the conversion error and opens nothing.
+    ''' </summary>
+    Public Sub EachShowsTheConversionError(w As ModalWatcher, ParamArray b() As Button)
+        For Each btn As Button In b
+            btn.PerformClick()
+        Next
+        Assert.Equal(b.Length, w.Texts.Count)
+        Assert.All(w.Texts, Sub(t) Assert.Contains("6mm", t))
+    End Sub
+
 End Module

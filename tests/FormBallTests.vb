@@ -116,4 +116,13 @@ Public Class FormBallTests
         End Using
     End Sub
 
+    <Fact>
+    Public Sub NonNumericFieldGivesAMessageOnDisplayAndTime()
+        Using w As New ModalWatcher, f As FormBall = OpenFilled()
+            f.txtDia.Text = "6mm"
+            EachShowsTheConversionError(w, f.BtnDisp, f.BtnDispCheck, f.BtnTimeA)
+            f.Close()
+        End Using
+    End Sub
+
 End Class

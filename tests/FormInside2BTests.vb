@@ -119,4 +119,25 @@ Public Class FormInside2BTests
         End Using
     End Sub
 
+    <Fact>
+    Public Sub NonNumericFieldGivesAMessageOnDisplayAndTime()
+        Using w As New ModalWatcher, f As FormInside2B = OpenFilled()
+            f.txtDia.Text = "6mm"
+            EachShowsTheConversionError(w, f.BtnDisp, f.BtnDispCheck, f.BtnTimeA)
+            f.Close()
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub ZeroDepthIsRefused()
+        IO.File.Delete(IO.Path.Combine(Dir, "in2bzero.nc"))
+        Using w As New ModalWatcher, f As FormInside2B = OpenFilled()
+            f.txtFile.Text = "in2bzero.nc" : f.txtDepth.Text = "0"
+            f.btnExe.PerformClick()
+            f.Close()
+            Assert.Equal({"Cutting Depth of Material is 0 or Minus Value."}, w.Texts)
+        End Using
+        Assert.False(IO.File.Exists(IO.Path.Combine(Dir, "in2bzero.nc")))
+    End Sub
+
 End Class

@@ -132,4 +132,36 @@ Public Class FormInside2Tests
         End Using
     End Sub
 
+    <Fact>
+    Public Sub NonNumericFieldGivesAMessageOnDisplayAndTime()
+        Using w As New ModalWatcher, f As FormInside2 = OpenFilled()
+            f.txtDia.Text = "6mm"
+            EachShowsTheConversionError(w, f.BtnDisp, f.BtnDispCheck, f.btnDispS, f.BtnTimeA)
+            f.Close()
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub ToolCornerCloseToTheInsideRadius()
+        Using w As New ModalWatcher, f As FormInside2 = OpenFilled()
+            ' The arc of the corner 3 less 2.5 is shorter than the R revision's upper levels.
+            f.txtRad.Text = "3"
+            f.btnExe.PerformClick()
+            Assert.DoesNotContain(IO.File.ReadAllLines(IO.Path.Combine(Dir, "in2.nc")), Function(l) l.Contains("NaN"))
+            ' Tool corner 2 in a sharp corner: no R cut, and the floor from wall to wall, 15.5 - 5 each
+            ' side.
+            f.txtRad.Text = "0"
+            f.btnExe.PerformClick()
+            Dim pl() As String = IO.File.ReadAllLines(IO.Path.Combine(Dir, "in2p.nc"))
+            Assert.Equal({"G01X-10.500", "G01X10.500"}, {pl(18), pl(20)})
+            ' On the corner 2 of a cut 1.5 deep the wall goes down to the depth less the remainder.
+            f.txtRad.Text = "2" : f.txtDepth.Text = "1.5"
+            f.btnExe.PerformClick()
+            f.Close()
+        End Using
+        Dim nc() As String = IO.File.ReadAllLines(IO.Path.Combine(Dir, "in2.nc"))
+        Assert.Equal(-1.0, nc.Where(Function(l) l.StartsWith("G01Z")).Min(Function(l) CDbl(l.Substring(4))), 3)
+        Assert.DoesNotContain("( ----------------- R CUT ------------------ )", nc)
+    End Sub
+
 End Class

@@ -135,4 +135,13 @@ Public Class FormInsideBTests
         End Using
     End Sub
 
+    <Fact>
+    Public Sub NonNumericFieldGivesAMessageOnDisplayAndTime()
+        Using w As New ModalWatcher, f As FormInsideB = OpenFilled()
+            f.txtDia.Text = "6mm"
+            EachShowsTheConversionError(w, f.BtnDisp, f.BtnDispCheck, f.BtnTimeA)
+            f.Close()
+        End Using
+    End Sub
+
 End Class

@@ -116,4 +116,48 @@ Public Class FormInsideTests
         End Using
     End Sub
 
+    <Fact>
+    Public Sub NonNumericFieldGivesAMessageOnDisplayAndTime()
+        Using w As New ModalWatcher, f As FormInside = OpenFilled()
+            f.txtDia.Text = "6mm"
+            EachShowsTheConversionError(w, f.BtnDisp, f.BtnDispCheck, f.btnDispS, f.BtnTimeA)
+            f.Close()
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub ZStepLongerThanTheToolCornerWritesTheFiles()
+        Using w As New ModalWatcher, f As FormInside = OpenFilled()
+            f.txtCornerR.Text = "1" : f.txtZkirikomi.Text = "3"
+            f.btnExe.PerformClick()
+            f.Close()
+            Assert.Equal("finished!", w.Texts.Last())
+        End Using
+        ' Three under the top of the corner 1 + 0.2 is past its bottom, so the whole 1.2 is in from
+        ' the wall line: the span runs from 5 to -23.8, four passes of 7.2, at Z 0.2 - 3.
+        Dim nc() As String = IO.File.ReadAllLines(IO.Path.Combine(Dir, "ins.nc"))
+        Assert.Equal({"G00X-2.200Y0.000", "G00Z7.200", "G01Z-2.800"}, nc.Skip(11).Take(3))
+        Assert.DoesNotContain(IO.File.ReadAllLines(IO.Path.Combine(Dir, "insc.nc")), Function(l) l.Contains("NaN"))
+    End Sub
+
+    <Fact>
+    Public Sub ToolCornerCloseToTheInsideRadius()
+        Using w As New ModalWatcher, f As FormInside = OpenFilled()
+            ' The arc of the corner 5.5 less 5 is shorter than the R revision's upper levels.
+            f.txtRad.Text = "5.5"
+            f.btnExe.PerformClick()
+            Assert.DoesNotContain(IO.File.ReadAllLines(IO.Path.Combine(Dir, "ins.nc")), Function(l) l.Contains("NaN"))
+            ' A tool corner 4.8 over the corner 4 of a 3 deep cut: one wall down to the depth less
+            ' the remainder, and no R cut.
+            f.txtRad.Text = "4" : f.txtDepth.Text = "3"
+            f.btnExe.PerformClick()
+            f.Close()
+        End Using
+        Dim nc() As String = IO.File.ReadAllLines(IO.Path.Combine(Dir, "ins.nc"))
+        Assert.Equal(-2.8, nc.Where(Function(l) l.StartsWith("G01Z")).Min(Function(l) CDbl(l.Substring(4))), 3)
+        Assert.DoesNotContain("( ----------------- R CUT ------------------ )", nc)
+        ' The floor's last pass keeps the tool's corner 4.8 off the wall: 4.8 - 30 + (6 - 4.8).
+        Assert.Contains("G00X-24.000Y0.000", IO.File.ReadAllLines(IO.Path.Combine(Dir, "insp.nc")))
+    End Sub
+
 End Class
