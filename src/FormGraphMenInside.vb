@@ -462,8 +462,8 @@ Public Class FormGraphMenInside
             ipx = Pwidth / 2
             ipy = Pheight / 2
 
-            rx = (Pos2.X - Pos1.X) / Pwidth
-            ry = (Pos2.Y - Pos1.Y) / Pheight
+            rx = Abs(Pos2.X - Pos1.X) / Pwidth
+            ry = Abs(Pos2.Y - Pos1.Y) / Pheight
 
             If rx > ry Then
                 rr = rx

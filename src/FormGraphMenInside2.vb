@@ -543,8 +543,8 @@ Public Class FormGraphMenInside2
                 Exit Sub
             End If
 
-            ' The ratios below take Pos2 minus Pos1, so the box is expected to be dragged from
-            ' upper left to lower right.
+            ' The ratios below take the box's width and height, so the box may be dragged in any
+            ' direction.
             Pos1 = PictureBox1.PointToClient(startPoint)                        '左上
             Pos2 = PictureBox1.PointToClient(endPoint)                          '右下
 
@@ -560,8 +560,8 @@ Public Class FormGraphMenInside2
 
             ' The larger ratio is used so the whole box fits. Example: a 200×100 box in an 800×600
             ' picture gives 0.25 and 0.167. Mratio is 0.25 and the scale grows fourfold.
-            Dim ratx As Double = (Pos2.X - Pos1.X) / Pwidth
-            Dim raty As Double = (Pos2.Y - Pos1.Y) / Pheight
+            Dim ratx As Double = Math.Abs(Pos2.X - Pos1.X) / Pwidth
+            Dim raty As Double = Math.Abs(Pos2.Y - Pos1.Y) / Pheight
             Dim Mratio As Double
             If ratx > raty Then
                 Mratio = ratx

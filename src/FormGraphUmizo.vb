@@ -568,8 +568,8 @@ Public Class FormGraphUmizo
             Dim xpos As Integer = CInt(Pwidth / 2.0)
             Dim ypos As Integer = CInt(Pheight / 2.0)
 
-            Dim scalx As Double = (Pos2.X - Pos1.X) / Pwidth
-            Dim scaly As Double = (Pos2.Y - Pos1.Y) / Pheight
+            Dim scalx As Double = Math.Abs(Pos2.X - Pos1.X) / Pwidth
+            Dim scaly As Double = Math.Abs(Pos2.Y - Pos1.Y) / Pheight
             Dim scalMax As Double
             ' The larger ratio is used so the whole box fits. Example: a 300 by 100 box in a 900
             ' by 700 picture gives 0.333 and 0.143, so Scal triples.

@@ -58,26 +58,52 @@ Public Class DisplayTests
         End Get
     End Property
 
-    <Theory, MemberData(NameOf(GraphForms))>
-    Public Sub GraphWindowDrawsThePathInEachView(formType As Type)
-        ' The values an editor's analysis() sets before it plots.
+    ''' <summary>Opens a graph window on a File10 from ncplot2, with the values an editor's analysis() sets before it plots.</summary>
+    Private Shared Function OpenGraph(formType As Type, ByRef pb As PictureBox) As Form
         Curdr = Dir : English = True
         LengX = 5 : XHaba = 20 : Depth = 8 : Acorner = 3 : CentZ = 0
         StartY = 0 : EndY = 30 : pai = Math.PI : AngR = pai / 20 : nx = 10
         SinG = Math.Sin(AngR) : CosG = Math.Cos(AngR)
         Kozai = New Box(-LengX - 20, StartY, 0, EndY)
         Assert.Equal(0, ncplot2(SampleNc()))
+        Dim f As Form = CType(Activator.CreateInstance(formType), Form)
+        f.Show()
+        Application.DoEvents()
+        pb = CType(f.Controls.Find("PictureBox1", True)(0), PictureBox)
+        Return f
+    End Function
 
-        Using w As New ModalWatcher, f As Form = CType(Activator.CreateInstance(formType), Form)
-            f.Show()
-            Application.DoEvents()
-            Dim pb As PictureBox = CType(f.Controls.Find("PictureBox1", True)(0), PictureBox)
+    ''' <summary>Raises a mouse event ("Down", "Move" or "Up") on the picture at client point (x, y).</summary>
+    Private Shared Sub Mouse(pb As PictureBox, what As String, b As MouseButtons, x As Integer, y As Integer)
+        GetType(Control).GetMethod("OnMouse" & what, Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance) _
+            .Invoke(pb, {New MouseEventArgs(b, 1, x, y, 0)})
+    End Sub
+
+    <Theory, MemberData(NameOf(GraphForms))>
+    Public Sub GraphWindowDrawsThePathInEachView(formType As Type)
+        Dim pb As PictureBox = Nothing
+        Using w As New ModalWatcher, f As Form = OpenGraph(formType, pb)
             Dim before As Integer = CyanPixels(pb)
             Assert.True(before > 0)
             CType(f.Controls.Find("ToolStrip1", True)(0), ToolStrip).Items("ToolXZ").PerformClick()
             Dim after As Integer = CyanPixels(pb)
             Assert.True(after > 0)
             Assert.NotEqual(before, after)
+            Assert.Empty(w.Texts)
+            f.Close()
+        End Using
+    End Sub
+
+    <Theory, MemberData(NameOf(GraphForms))>
+    Public Sub BoxDraggedUpAndLeftZoomsIn(formType As Type)
+        Dim pb As PictureBox = Nothing
+        Using w As New ModalWatcher, f As Form = OpenGraph(formType, pb)
+            Dim s0 As Double = Scal
+            Mouse(pb, "Down", MouseButtons.Left, 500, 400)
+            Mouse(pb, "Move", MouseButtons.Left, 300, 300)
+            Mouse(pb, "Up", MouseButtons.Left, 300, 300)
+            ' The box is 200 px wide and 100 px high, so its width sets the zoom.
+            Assert.Equal(s0 * pb.Width / 200, Scal, 6)
             Assert.Empty(w.Texts)
             f.Close()
         End Using
