@@ -411,6 +411,7 @@ Public Class FormGraphMenInside
         End If
         Dim ctrl As Control = CType(sender, Control)
         startPoint = ctrl.PointToScreen(New Point(e.X, e.Y))
+        endPoint = New Point(0, 0)
     End Sub
 
     Private Sub PictureBox1_MouseMove(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles PictureBox1.MouseMove
@@ -441,8 +442,8 @@ Public Class FormGraphMenInside
                 End If
             Next
             theRectangle = New Rectangle(0, 0, 0, 0)
-            ' (0,0) marks "no drag in progress". Both points are reset to it after each zoom, so a
-            ' click without movement exits here.
+            ' (0,0) marks "no drag in progress". endPoint is reset to it at each press and both
+            ' points after each zoom, so a click without movement exits here.
             If startPoint.X = 0 And startPoint.Y = 0 Then Exit Sub
             If endPoint.X = 0 And endPoint.Y = 0 Then Exit Sub
             ' Boxes under 10 px in either direction are treated as a click, not a zoom.

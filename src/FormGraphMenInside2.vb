@@ -497,6 +497,7 @@ Public Class FormGraphMenInside2
         End If
         Dim ctrl As Control = CType(sender, Control)
         Me.startPoint = ctrl.PointToScreen(New Point(e.X, e.Y))
+        Me.endPoint = New Point(0, 0)
 
 
     End Sub
@@ -530,7 +531,7 @@ Public Class FormGraphMenInside2
             Next
             theRectangle = New Rectangle(0, 0, 0, 0)
             ' (0,0) means no drag took place. A click without movement leaves endPoint at (0,0)
-            ' after the reset below.
+            ' after the reset in MouseDown.
             If startPoint.X = 0 And startPoint.Y = 0 Then
                 Exit Sub
             End If

@@ -427,6 +427,7 @@ Public Class FormGraphMentori
         ' Screen coordinates, because DrawReversibleFrame draws on the screen. The start point is
         ' recorded for any button, but only the left button starts a drag.
         startPoint = c.PointToScreen(New Point(e.X, e.Y))
+        endPoint = New Point(0, 0)
     End Sub
 
     '選択した領域背景色

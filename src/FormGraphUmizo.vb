@@ -502,6 +502,7 @@ Public Class FormGraphUmizo
 
         Dim c As Control = CType(sender, Control)
         startPoint = c.PointToScreen(New Point(e.X, e.Y))
+        endPoint = New Point(0, 0)
 
 
     End Sub
@@ -549,7 +550,8 @@ Public Class FormGraphUmizo
             ' An empty rectangle makes the first erase of the next drag draw nothing.
             theRectangle = New Rectangle(0, 0, 0, 0)
 
-            ' (0,0) serves as "no drag"; both points are reset to it after each zoom.
+            ' (0,0) serves as "no drag"; endPoint is reset to it at each press and both points
+            ' after each zoom.
             If startPoint.X = 0 And startPoint.Y = 0 Then Exit Sub
             If endPoint.X = 0 And endPoint.Y = 0 Then Exit Sub
             ' Drags under 10 pixels in either direction count as clicks and leave the view

@@ -109,4 +109,22 @@ Public Class DisplayTests
         End Using
     End Sub
 
+    <Theory, MemberData(NameOf(GraphForms))>
+    Public Sub ClickAfterARejectedSmallDragDoesNotZoom(formType As Type)
+        Dim pb As PictureBox = Nothing
+        Using w As New ModalWatcher, f As Form = OpenGraph(formType, pb)
+            Dim s0 As Double = Scal
+            Mouse(pb, "Down", MouseButtons.Left, 100, 100)
+            Mouse(pb, "Move", MouseButtons.Left, 105, 105)
+            Mouse(pb, "Up", MouseButtons.Left, 105, 105)
+            For Each b As MouseButtons In {MouseButtons.Left, MouseButtons.Right}
+                Mouse(pb, "Down", b, 400, 300)
+                Mouse(pb, "Up", b, 400, 300)
+                Assert.Equal(s0, Scal)
+            Next
+            Assert.Empty(w.Texts)
+            f.Close()
+        End Using
+    End Sub
+
 End Class
