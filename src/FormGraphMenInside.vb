@@ -28,6 +28,7 @@ Public Class FormGraphMenInside
     Dim endPoint As Point
     Dim Pos1 As Point
     Dim Pos2 As Point
+    Dim isMsg As Boolean
     '
     '        プロジェクトの測定
     '
@@ -104,9 +105,12 @@ Public Class FormGraphMenInside
             End If
             '
             ncplot20()
+            isMsg = False
             '
         Catch ex As Exception
-            MsgBox(ex.Message)
+            ' Paint runs this too, and a box over the picture makes it paint again, so an error
+            ' is shown once until a plot succeeds.
+            If Not isMsg Then isMsg = True : MsgBox(ex.Message)
         End Try
 
     End Sub

@@ -32,6 +32,7 @@ Public Class FormGraphMenInside2
     Dim endPoint As Point
     Dim Pos1 As Point
     Dim Pos2 As Point
+    Dim isMsg As Boolean = False
 
     Private Sub FormGraphMentori_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
 
@@ -113,9 +114,12 @@ Public Class FormGraphMenInside2
             End If
 
             Call ncplot20()     '外径座標
+            isMsg = False
 
         Catch ex As Exception
-            MsgBox(ex.Message)
+            ' Paint runs this too, and a box over the picture makes it paint again, so an error
+            ' is shown once until a plot succeeds.
+            If Not isMsg Then isMsg = True : MsgBox(ex.Message)
         End Try
 
     End Sub

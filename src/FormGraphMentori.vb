@@ -33,6 +33,7 @@ Public Class FormGraphMentori
     Dim endPoint As Point
     Dim Pos1 As Point
     Dim Pos2 As Point
+    Dim isMsg As Boolean = False
 
     Private Sub FormGraphMentori_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
 
@@ -112,9 +113,12 @@ Public Class FormGraphMentori
                 zahyokei(nxtPen)
             End If
             ncplot20()
+            isMsg = False
 
         Catch ex As Exception
-            MsgBox(ex.Message)
+            ' Paint runs this too, and a box over the picture makes it paint again, so an error
+            ' is shown once until a plot succeeds.
+            If Not isMsg Then isMsg = True : MsgBox(ex.Message)
         End Try
     End Sub
 

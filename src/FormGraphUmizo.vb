@@ -23,6 +23,7 @@ Public Class FormGraphUmizo
     Dim startPoint As Point
     Dim endPoint As Point
     Dim Pos1, Pos2 As Point
+    Dim isMsg As Boolean = False
 
     Private Sub FormGraphMentori_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         icl = True
@@ -110,9 +111,12 @@ Public Class FormGraphUmizo
             End If
 
             ncplot20()
+            isMsg = False
 
         Catch ex As Exception
-            MsgBox(ex.Message)
+            ' Paint runs this too, and a box over the picture makes it paint again, so an error
+            ' is shown once until a plot succeeds.
+            If Not isMsg Then isMsg = True : MsgBox(ex.Message)
         End Try
 
 

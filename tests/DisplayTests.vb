@@ -127,4 +127,31 @@ Public Class DisplayTests
         End Using
     End Sub
 
+    <Theory, MemberData(NameOf(GraphForms))>
+    Public Sub MissingFile10GivesOneMessageWhileThePictureRepaints(formType As Type)
+        Dim pb As PictureBox = Nothing
+        Using f As Form = OpenGraph(formType, pb), tm As New Timer With {.Interval = 50}
+            IO.File.Delete(IO.Path.Combine(Dir, "File10"))
+            ' Each message box is counted and answered from its own loop, as a user would. After a
+            ' second File10 comes back, which ends any run of boxes.
+            Dim boxes As Integer = 0, ticks As Integer = 0
+            AddHandler tm.Tick, Sub()
+                                    ticks += 1
+                                    If ticks = 20 Then ncplot2(SampleNc())
+                                    For Each m As Form In Application.OpenForms.Cast(Of Form).Where(Function(x) x.Modal AndAlso x.Tag Is Nothing).ToList()
+                                        m.Tag = "seen" : boxes += 1
+                                        m.BeginInvoke(New MethodInvoker(Sub() m.DialogResult = DialogResult.OK))
+                                    Next
+                                End Sub
+            tm.Start()
+            pb.Invalidate()
+            Dim t As Date = Now.AddSeconds(1.5)
+            Do While Now < t
+                Application.DoEvents()
+            Loop
+            Assert.Equal(1, boxes)
+            f.Close()
+        End Using
+    End Sub
+
 End Class
