@@ -208,47 +208,50 @@ Public Class FormGraphMenInside
         Dim bf() As String
         '
         Ssr = New System.IO.StreamReader(Curdr & "\File10")
-        myPen.color = Color.Cyan
-        myPen.width = 1
-        myPenD.color = Color.Yellow
-        myPenD.width = 1
-        ' File10 holds pairs of lines: a record code, then its values separated by single spaces.
-        ' The loop stops at end of file or at code -9999. Unknown codes are skipped.
-        Do
-            data1 = Ssr.ReadLine
-            If data1 Is Nothing Then
-                Exit Do
-            End If
-            kp1 = data1
-            If kp1 = -9999 Then
-                Exit Do
-            End If
-            data1 = Ssr.ReadLine
-            bf = data1.Split(" ")
-            kp2 = 0
-            For Each s1 In bf
-                kp2 = kp2 + 1
-                ' Values are stored from index 1. More than 10 values overflow cir, and
-                ' MentoriPlot's handler shows the error in a message box.
-                cir(kp2) = s1
-            Next
-            '
-            If kp1 = 1011 Or kp1 = 1012 Then
-                movf2(3, cir, 4, cp, 1)
-                If kp1 = 1011 Then
-                    GoLine(cir, cp)
-                Else
-                    GoLineD(cir, cp)
+        Try
+            myPen.color = Color.Cyan
+            myPen.width = 1
+            myPenD.color = Color.Yellow
+            myPenD.width = 1
+            ' File10 holds pairs of lines: a record code, then its values separated by single spaces.
+            ' The loop stops at end of file or at code -9999. Unknown codes are skipped.
+            Do
+                data1 = Ssr.ReadLine
+                If data1 Is Nothing Then
+                    Exit Do
                 End If
-            ElseIf kp1 = 1013 Then
-                pltArr(cir)
-            ElseIf kp1 = 1014 And icir Then
-                dspCir(cir)
-            ElseIf kp1 = -9988 Then
-                dspArc(cir)
-            End If
-        Loop While data1 IsNot Nothing
-        Ssr.Close()
+                kp1 = data1
+                If kp1 = -9999 Then
+                    Exit Do
+                End If
+                data1 = Ssr.ReadLine
+                bf = data1.Split(" ")
+                kp2 = 0
+                For Each s1 In bf
+                    kp2 = kp2 + 1
+                    ' Values are stored from index 1. More than 10 values overflow cir, and
+                    ' MentoriPlot's handler shows the error in a message box.
+                    cir(kp2) = s1
+                Next
+                '
+                If kp1 = 1011 Or kp1 = 1012 Then
+                    movf2(3, cir, 4, cp, 1)
+                    If kp1 = 1011 Then
+                        GoLine(cir, cp)
+                    Else
+                        GoLineD(cir, cp)
+                    End If
+                ElseIf kp1 = 1013 Then
+                    pltArr(cir)
+                ElseIf kp1 = 1014 And icir Then
+                    dspCir(cir)
+                ElseIf kp1 = -9988 Then
+                    dspArc(cir)
+                End If
+            Loop While data1 IsNot Nothing
+        Finally
+            Ssr.Close()
+        End Try
     End Sub
 
     Private Sub ToolXY_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ToolXY.Click

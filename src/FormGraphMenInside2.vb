@@ -292,47 +292,50 @@ Public Class FormGraphMenInside2
         Dim valb(3) As Double
 
         ssr = New System.IO.StreamReader(Curdr & "\File10")
-        myPen.color = Color.Cyan
-        myPen.width = 1
-        myPenD.color = Color.Yellow
-        myPenD.width = 1
-        Do
-            str20 = ssr.ReadLine
-            If str20 Is Nothing Then                '最後の行の場合はぬける
-                Exit Do
-            End If
-            ' The implicit conversion throws on a non-numeric line, and MentoriPlot's handler
-            ' shows the message.
-            kcode = str20                               '１行目読込・数字に変換
-            If kcode = -9999 Then                       '終了の時はぬける
-                Exit Do
-            End If
-            str20 = ssr.ReadLine                        '２行目読込
-            ' Values go into val from index 1. A record can hold at most 10 values.
-            str20a = str20.Split(" ")          '２行目変数配分
-            itp = 0
-            For Each a In str20a
-                itp = itp + 1
-                val(itp) = a
-            Next
-            ' 1011 draws with myPen, 1012 with myPenD.
-            If kcode = 1011 Or kcode = 1012 Then        'Goスルー
-                movf2(3, val, 4, valb, 1)
-                If kcode = 1011 Then
-                    GoLine(val, valb)
-                Else
-                    GoLineD(val, valb)
+        Try
+            myPen.color = Color.Cyan
+            myPen.width = 1
+            myPenD.color = Color.Yellow
+            myPenD.width = 1
+            Do
+                str20 = ssr.ReadLine
+                If str20 Is Nothing Then                '最後の行の場合はぬける
+                    Exit Do
                 End If
-            ElseIf kcode = 1013 Then                    '矢印スルー
-                pltArr(val)
-            ElseIf kcode = 1014 And icir = True Then    '円スルー
-                dspCir(val)
-            ElseIf kcode = -9988 Then                   '円弧スルー
-                dspArc(val)
-            End If
-        Loop While str20 IsNot Nothing
+                ' The implicit conversion throws on a non-numeric line, and MentoriPlot's handler
+                ' shows the message.
+                kcode = str20                               '１行目読込・数字に変換
+                If kcode = -9999 Then                       '終了の時はぬける
+                    Exit Do
+                End If
+                str20 = ssr.ReadLine                        '２行目読込
+                ' Values go into val from index 1. A record can hold at most 10 values.
+                str20a = str20.Split(" ")          '２行目変数配分
+                itp = 0
+                For Each a In str20a
+                    itp = itp + 1
+                    val(itp) = a
+                Next
+                ' 1011 draws with myPen, 1012 with myPenD.
+                If kcode = 1011 Or kcode = 1012 Then        'Goスルー
+                    movf2(3, val, 4, valb, 1)
+                    If kcode = 1011 Then
+                        GoLine(val, valb)
+                    Else
+                        GoLineD(val, valb)
+                    End If
+                ElseIf kcode = 1013 Then                    '矢印スルー
+                    pltArr(val)
+                ElseIf kcode = 1014 And icir = True Then    '円スルー
+                    dspCir(val)
+                ElseIf kcode = -9988 Then                   '円弧スルー
+                    dspArc(val)
+                End If
+            Loop While str20 IsNot Nothing
 
-        ssr.Close()
+        Finally
+            ssr.Close()
+        End Try
 
     End Sub
 

@@ -224,45 +224,48 @@ Public Class FormGraphMentori
         ' an exception, which MentoriPlot shows in a message box. dat is not cleared between
         ' records, so a shorter line leaves earlier values in place.
         Ssr = New StreamReader(CommonModule.Curdr + "\File10")
+        Try
 
-        myPen.color = Color.Cyan    'シアン
-        myPen.width = 1
-        myPenD.color = Color.Yellow
-        myPenD.width = 1
+            myPen.color = Color.Cyan    'シアン
+            myPen.width = 1
+            myPenD.color = Color.Yellow
+            myPenD.width = 1
 
-        Do
-            datstr = Ssr.ReadLine()
-            If datstr Is Nothing Then Exit Do
-            nd = CInt(datstr)
-            If nd = -9999 Then Exit Do      '通常このデータで終わり
+            Do
+                datstr = Ssr.ReadLine()
+                If datstr Is Nothing Then Exit Do
+                nd = CInt(datstr)
+                If nd = -9999 Then Exit Do      '通常このデータで終わり
 
-            datstr = Ssr.ReadLine
-            Dim vals As String() = datstr.Split(New Char() {" "c})
-            ip = 0
-            For Each s As String In vals
-                ip = ip + 1
-                dat(ip) = CDbl(s)
-            Next
+                datstr = Ssr.ReadLine
+                Dim vals As String() = datstr.Split(New Char() {" "c})
+                ip = 0
+                For Each s As String In vals
+                    ip = ip + 1
+                    dat(ip) = CDbl(s)
+                Next
 
-            If nd = 1011 Or nd = 1012 Then      'ＮＣラインと黄色の線
-                DispModule.movf2(3, dat, 4, krad, 1)
-                If nd = 1011 Then
-                    GoLine(dat, krad)
-                Else
-                    GoLineD(dat, krad)
+                If nd = 1011 Or nd = 1012 Then      'ＮＣラインと黄色の線
+                    DispModule.movf2(3, dat, 4, krad, 1)
+                    If nd = 1011 Then
+                        GoLine(dat, krad)
+                    Else
+                        GoLineD(dat, krad)
+                    End If
+                ElseIf nd = 1013 Then
+                    pltArr(dat)
+                ElseIf nd = 1014 And icir Then
+                    dspCir(dat)
+                ElseIf nd = -9988 Then
+                    dspArc(dat)
                 End If
-            ElseIf nd = 1013 Then
-                pltArr(dat)
-            ElseIf nd = 1014 And icir Then
-                dspCir(dat)
-            ElseIf nd = -9988 Then
-                dspArc(dat)
-            End If
 
-        Loop While Not datstr Is Nothing
+            Loop While Not datstr Is Nothing
 
 
-        Ssr.Close()
+        Finally
+            Ssr.Close()
+        End Try
     End Sub
 
     Private Sub ToolXY_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ToolXY.Click

@@ -277,59 +277,62 @@ Public Class FormGraphUmizo
         Dim Pnts(3) As Double
 
         Ssr = New System.IO.StreamReader(Curdr & "\File10")
+        Try
 
-        myPen.color = color.cyan
-        myPen.width = 1
+            myPen.color = color.cyan
+            myPen.width = 1
 
-        myPenD.color = color.yellow
-        myPenD.width = 1
+            myPenD.color = color.yellow
+            myPenD.width = 1
 
-        ' File10 holds pairs of lines: a code, then its values separated by single spaces. The
-        ' pairs end at -9999 or at end of file. Two spaces in a row give an empty word, and CDbl
-        ' then throws.
-        Do
-            code = Ssr.ReadLine()
-            If code Is Nothing Then Exit Do
-            cod = CInt(code)
-            If cod = -9999 Then Exit Do
-            code = Ssr.ReadLine()
+            ' File10 holds pairs of lines: a code, then its values separated by single spaces. The
+            ' pairs end at -9999 or at end of file. Two spaces in a row give an empty word, and CDbl
+            ' then throws.
+            Do
+                code = Ssr.ReadLine()
+                If code Is Nothing Then Exit Do
+                cod = CInt(code)
+                If cod = -9999 Then Exit Do
+                code = Ssr.ReadLine()
 
-            Dim words() As String = code.Split(" "c)
-            nendt = 0
-            For Each word As String In words
-                nendt += 1
-                ' VAR is filled from index 1 and holds at most 10 values. It is not cleared, so
-                ' entries past this record's count keep the previous record's values.
-                VAR(nendt) = CDbl(word)
+                Dim words() As String = code.Split(" "c)
+                nendt = 0
+                For Each word As String In words
+                    nendt += 1
+                    ' VAR is filled from index 1 and holds at most 10 values. It is not cleared, so
+                    ' entries past this record's count keep the previous record's values.
+                    VAR(nendt) = CDbl(word)
 
-            Next
+                Next
 
-            If cod = 1011 Or cod = 1012 Then
+                If cod = 1011 Or cod = 1012 Then
 
-                Call movf2(3, VAR, 4, Pnts, 1)
+                    Call movf2(3, VAR, 4, Pnts, 1)
 
-                If cod = 1011 Then
-                    Call GoLine(VAR, Pnts)
+                    If cod = 1011 Then
+                        Call GoLine(VAR, Pnts)
 
-                Else  '1012
-                    Call GoLineD(VAR, Pnts)
+                    Else  '1012
+                        Call GoLineD(VAR, Pnts)
+
+                    End If
+
+                ElseIf cod = 1013 Then
+                    Call pltArr(VAR)
+
+                ElseIf cod = 1014 And icir Then
+                    Call dspCir(VAR)
+
+                ElseIf cod = -9988 Then
+                    Call dspArc(VAR)
 
                 End If
 
-            ElseIf cod = 1013 Then
-                Call pltArr(VAR)
+            Loop Until code Is Nothing
 
-            ElseIf cod = 1014 And icir Then
-                Call dspCir(VAR)
-
-            ElseIf cod = -9988 Then
-                Call dspArc(VAR)
-
-            End If
-
-        Loop Until code Is Nothing
-
-        Ssr.Close()
+        Finally
+            Ssr.Close()
+        End Try
 
     End Sub
 
