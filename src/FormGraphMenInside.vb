@@ -173,6 +173,7 @@ Public Class FormGraphMenInside
         pn(4).X = -XHaba
         pn(4).Z = acorner - Depth
         FilPolygn(Brushes.PeachPuff, pn)
+        myPenC.Dispose()
         myPenC = New Pen(Color.Magenta, 2.0F)
         ' Indices 1 to 3 are the arc center used in the loop above, and index 4 is acorner. The
         ' circle is drawn at both the StartY and EndY ends.
@@ -189,6 +190,7 @@ Public Class FormGraphMenInside
         GoLinP(K3.EP, 0.0, KC1.EP, 0.0)
         GoLinP(K3.SP, 0.0, KC1.SP, 0.0)
         GoLinP(K3.ep, -Depth, KC1.ep, -Depth)
+        myPenC.Dispose()
         myPenC = New Pen(Color.Yellow, 1.0F)
         myPen.color = Color.White
         Kozai.Get4Line(K1)

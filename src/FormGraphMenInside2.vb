@@ -223,6 +223,7 @@ Public Class FormGraphMenInside2
         sp(4).X = hPichX
         FilPolygn(Brushes.PeachPuff, sp)
 
+        myPenC.Dispose()
         myPenC = New Pen(Color.Magenta, 2)      'カラーペン定義
         vx(1) = CommonModule.Acorner - hPichX
         vx(2) = CommonModule.StartY         'Y
@@ -260,6 +261,7 @@ Public Class FormGraphMenInside2
         GoLinP(clnDo.EP, 0, clnDo.EP, -CommonModule.Depth)
         GoLinP(clnDo.SP, 0, clnDo.SP, -CommonModule.Depth)
 
+        myPenC.Dispose()
         myPenC = New Pen(Color.Yellow, 1)
         myPen.color = Color.White
 

@@ -185,6 +185,7 @@ Public Class FormGraphMentori
         pp(4).Z = 0
         DispModule.FilPolygn(Brushes.Pink, pp)
 
+        myPenC.Dispose()
         myPenC = New Pen(Color.Magenta, 2)
         dat(1) = -CommonModule.LengX
         dat(2) = CommonModule.StartY
@@ -200,6 +201,7 @@ Public Class FormGraphMentori
 
         GoLinP(lk1.EP, -CommonModule.LengX, lk2.EP, -CommonModule.LengX)
         GoLinP(lk2.SP, 0.0, lk1.SP, 0.0)
+        myPenC.Dispose()
         myPenC = New Pen(Color.Yellow, 1)
 
         myPen.color = Color.White

@@ -238,6 +238,7 @@ Public Class FormGraphUmizo
 
         Call FilPolygn(Brushes.Pink, Pnta)
 
+        myPenC.Dispose()
         myPenC = New System.Drawing.Pen(Drawing.Color.Magenta, 2)
 
         xyz(1) = 0
@@ -262,6 +263,7 @@ Public Class FormGraphUmizo
         Call GoLinL(ldn, 0.0, 0.0)
 
         ' myPenC is set back to yellow 1 px, so later drawing with it is not magenta.
+        myPenC.Dispose()
         myPenC = New System.Drawing.Pen(Drawing.Color.Yellow, 1)
 
     End Sub
