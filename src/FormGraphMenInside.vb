@@ -28,6 +28,7 @@ Public Class FormGraphMenInside
     Dim endPoint As Point
     Dim Pos1 As Point
     Dim Pos2 As Point
+    Dim isMsg As Boolean
     '
     '        プロジェクトの測定
     '
@@ -104,9 +105,12 @@ Public Class FormGraphMenInside
             End If
             '
             ncplot20()
+            isMsg = False
             '
         Catch ex As Exception
-            MsgBox(ex.Message)
+            ' Paint runs this too, and a box over the picture makes it paint again, so an error
+            ' is shown once until a plot succeeds.
+            If Not isMsg Then isMsg = True : MsgBox(ex.Message)
         End Try
 
     End Sub
@@ -169,6 +173,7 @@ Public Class FormGraphMenInside
         pn(4).X = -XHaba
         pn(4).Z = acorner - Depth
         FilPolygn(Brushes.PeachPuff, pn)
+        myPenC.Dispose()
         myPenC = New Pen(Color.Magenta, 2.0F)
         ' Indices 1 to 3 are the arc center used in the loop above, and index 4 is acorner. The
         ' circle is drawn at both the StartY and EndY ends.
@@ -185,6 +190,7 @@ Public Class FormGraphMenInside
         GoLinP(K3.EP, 0.0, KC1.EP, 0.0)
         GoLinP(K3.SP, 0.0, KC1.SP, 0.0)
         GoLinP(K3.ep, -Depth, KC1.ep, -Depth)
+        myPenC.Dispose()
         myPenC = New Pen(Color.Yellow, 1.0F)
         myPen.color = Color.White
         Kozai.Get4Line(K1)
@@ -204,47 +210,50 @@ Public Class FormGraphMenInside
         Dim bf() As String
         '
         Ssr = New System.IO.StreamReader(Curdr & "\File10")
-        myPen.color = Color.Cyan
-        myPen.width = 1
-        myPenD.color = Color.Yellow
-        myPenD.width = 1
-        ' File10 holds pairs of lines: a record code, then its values separated by single spaces.
-        ' The loop stops at end of file or at code -9999. Unknown codes are skipped.
-        Do
-            data1 = Ssr.ReadLine
-            If data1 Is Nothing Then
-                Exit Do
-            End If
-            kp1 = data1
-            If kp1 = -9999 Then
-                Exit Do
-            End If
-            data1 = Ssr.ReadLine
-            bf = data1.Split(" ")
-            kp2 = 0
-            For Each s1 In bf
-                kp2 = kp2 + 1
-                ' Values are stored from index 1. More than 10 values overflow cir, and
-                ' MentoriPlot's handler shows the error in a message box.
-                cir(kp2) = s1
-            Next
-            '
-            If kp1 = 1011 Or kp1 = 1012 Then
-                movf2(3, cir, 4, cp, 1)
-                If kp1 = 1011 Then
-                    GoLine(cir, cp)
-                Else
-                    GoLineD(cir, cp)
+        Try
+            myPen.color = Color.Cyan
+            myPen.width = 1
+            myPenD.color = Color.Yellow
+            myPenD.width = 1
+            ' File10 holds pairs of lines: a record code, then its values separated by single spaces.
+            ' The loop stops at end of file or at code -9999. Unknown codes are skipped.
+            Do
+                data1 = Ssr.ReadLine
+                If data1 Is Nothing Then
+                    Exit Do
                 End If
-            ElseIf kp1 = 1013 Then
-                pltArr(cir)
-            ElseIf kp1 = 1014 And icir Then
-                dspCir(cir)
-            ElseIf kp1 = -9988 Then
-                dspArc(cir)
-            End If
-        Loop While data1 IsNot Nothing
-        Ssr.Close()
+                kp1 = data1
+                If kp1 = -9999 Then
+                    Exit Do
+                End If
+                data1 = Ssr.ReadLine
+                bf = data1.Split(" ")
+                kp2 = 0
+                For Each s1 In bf
+                    kp2 = kp2 + 1
+                    ' Values are stored from index 1. More than 10 values overflow cir, and
+                    ' MentoriPlot's handler shows the error in a message box.
+                    cir(kp2) = s1
+                Next
+                '
+                If kp1 = 1011 Or kp1 = 1012 Then
+                    movf2(3, cir, 4, cp, 1)
+                    If kp1 = 1011 Then
+                        GoLine(cir, cp)
+                    Else
+                        GoLineD(cir, cp)
+                    End If
+                ElseIf kp1 = 1013 Then
+                    pltArr(cir)
+                ElseIf kp1 = 1014 And icir Then
+                    dspCir(cir)
+                ElseIf kp1 = -9988 Then
+                    dspArc(cir)
+                End If
+            Loop While data1 IsNot Nothing
+        Finally
+            Ssr.Close()
+        End Try
     End Sub
 
     Private Sub ToolXY_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ToolXY.Click
@@ -411,6 +420,7 @@ Public Class FormGraphMenInside
         End If
         Dim ctrl As Control = CType(sender, Control)
         startPoint = ctrl.PointToScreen(New Point(e.X, e.Y))
+        endPoint = New Point(0, 0)
     End Sub
 
     Private Sub PictureBox1_MouseMove(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles PictureBox1.MouseMove
@@ -441,8 +451,8 @@ Public Class FormGraphMenInside
                 End If
             Next
             theRectangle = New Rectangle(0, 0, 0, 0)
-            ' (0,0) marks "no drag in progress". Both points are reset to it after each zoom, so a
-            ' click without movement exits here.
+            ' (0,0) marks "no drag in progress". endPoint is reset to it at each press and both
+            ' points after each zoom, so a click without movement exits here.
             If startPoint.X = 0 And startPoint.Y = 0 Then Exit Sub
             If endPoint.X = 0 And endPoint.Y = 0 Then Exit Sub
             ' Boxes under 10 px in either direction are treated as a click, not a zoom.
@@ -462,8 +472,8 @@ Public Class FormGraphMenInside
             ipx = Pwidth / 2
             ipy = Pheight / 2
 
-            rx = (Pos2.X - Pos1.X) / Pwidth
-            ry = (Pos2.Y - Pos1.Y) / Pheight
+            rx = Abs(Pos2.X - Pos1.X) / Pwidth
+            ry = Abs(Pos2.Y - Pos1.Y) / Pheight
 
             If rx > ry Then
                 rr = rx

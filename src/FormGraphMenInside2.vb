@@ -32,6 +32,7 @@ Public Class FormGraphMenInside2
     Dim endPoint As Point
     Dim Pos1 As Point
     Dim Pos2 As Point
+    Dim isMsg As Boolean = False
 
     Private Sub FormGraphMentori_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
 
@@ -113,9 +114,12 @@ Public Class FormGraphMenInside2
             End If
 
             Call ncplot20()     '外径座標
+            isMsg = False
 
         Catch ex As Exception
-            MsgBox(ex.Message)
+            ' Paint runs this too, and a box over the picture makes it paint again, so an error
+            ' is shown once until a plot succeeds.
+            If Not isMsg Then isMsg = True : MsgBox(ex.Message)
         End Try
 
     End Sub
@@ -219,6 +223,7 @@ Public Class FormGraphMenInside2
         sp(4).X = hPichX
         FilPolygn(Brushes.PeachPuff, sp)
 
+        myPenC.Dispose()
         myPenC = New Pen(Color.Magenta, 2)      'カラーペン定義
         vx(1) = CommonModule.Acorner - hPichX
         vx(2) = CommonModule.StartY         'Y
@@ -256,6 +261,7 @@ Public Class FormGraphMenInside2
         GoLinP(clnDo.EP, 0, clnDo.EP, -CommonModule.Depth)
         GoLinP(clnDo.SP, 0, clnDo.SP, -CommonModule.Depth)
 
+        myPenC.Dispose()
         myPenC = New Pen(Color.Yellow, 1)
         myPen.color = Color.White
 
@@ -288,47 +294,50 @@ Public Class FormGraphMenInside2
         Dim valb(3) As Double
 
         ssr = New System.IO.StreamReader(Curdr & "\File10")
-        myPen.color = Color.Cyan
-        myPen.width = 1
-        myPenD.color = Color.Yellow
-        myPenD.width = 1
-        Do
-            str20 = ssr.ReadLine
-            If str20 Is Nothing Then                '最後の行の場合はぬける
-                Exit Do
-            End If
-            ' The implicit conversion throws on a non-numeric line, and MentoriPlot's handler
-            ' shows the message.
-            kcode = str20                               '１行目読込・数字に変換
-            If kcode = -9999 Then                       '終了の時はぬける
-                Exit Do
-            End If
-            str20 = ssr.ReadLine                        '２行目読込
-            ' Values go into val from index 1. A record can hold at most 10 values.
-            str20a = str20.Split(" ")          '２行目変数配分
-            itp = 0
-            For Each a In str20a
-                itp = itp + 1
-                val(itp) = a
-            Next
-            ' 1011 draws with myPen, 1012 with myPenD.
-            If kcode = 1011 Or kcode = 1012 Then        'Goスルー
-                movf2(3, val, 4, valb, 1)
-                If kcode = 1011 Then
-                    GoLine(val, valb)
-                Else
-                    GoLineD(val, valb)
+        Try
+            myPen.color = Color.Cyan
+            myPen.width = 1
+            myPenD.color = Color.Yellow
+            myPenD.width = 1
+            Do
+                str20 = ssr.ReadLine
+                If str20 Is Nothing Then                '最後の行の場合はぬける
+                    Exit Do
                 End If
-            ElseIf kcode = 1013 Then                    '矢印スルー
-                pltArr(val)
-            ElseIf kcode = 1014 And icir = True Then    '円スルー
-                dspCir(val)
-            ElseIf kcode = -9988 Then                   '円弧スルー
-                dspArc(val)
-            End If
-        Loop While str20 IsNot Nothing
+                ' The implicit conversion throws on a non-numeric line, and MentoriPlot's handler
+                ' shows the message.
+                kcode = str20                               '１行目読込・数字に変換
+                If kcode = -9999 Then                       '終了の時はぬける
+                    Exit Do
+                End If
+                str20 = ssr.ReadLine                        '２行目読込
+                ' Values go into val from index 1. A record can hold at most 10 values.
+                str20a = str20.Split(" ")          '２行目変数配分
+                itp = 0
+                For Each a In str20a
+                    itp = itp + 1
+                    val(itp) = a
+                Next
+                ' 1011 draws with myPen, 1012 with myPenD.
+                If kcode = 1011 Or kcode = 1012 Then        'Goスルー
+                    movf2(3, val, 4, valb, 1)
+                    If kcode = 1011 Then
+                        GoLine(val, valb)
+                    Else
+                        GoLineD(val, valb)
+                    End If
+                ElseIf kcode = 1013 Then                    '矢印スルー
+                    pltArr(val)
+                ElseIf kcode = 1014 And icir = True Then    '円スルー
+                    dspCir(val)
+                ElseIf kcode = -9988 Then                   '円弧スルー
+                    dspArc(val)
+                End If
+            Loop While str20 IsNot Nothing
 
-        ssr.Close()
+        Finally
+            ssr.Close()
+        End Try
 
     End Sub
 
@@ -497,6 +506,7 @@ Public Class FormGraphMenInside2
         End If
         Dim ctrl As Control = CType(sender, Control)
         Me.startPoint = ctrl.PointToScreen(New Point(e.X, e.Y))
+        Me.endPoint = New Point(0, 0)
 
 
     End Sub
@@ -530,7 +540,7 @@ Public Class FormGraphMenInside2
             Next
             theRectangle = New Rectangle(0, 0, 0, 0)
             ' (0,0) means no drag took place. A click without movement leaves endPoint at (0,0)
-            ' after the reset below.
+            ' after the reset in MouseDown.
             If startPoint.X = 0 And startPoint.Y = 0 Then
                 Exit Sub
             End If
@@ -543,8 +553,8 @@ Public Class FormGraphMenInside2
                 Exit Sub
             End If
 
-            ' The ratios below take Pos2 minus Pos1, so the box is expected to be dragged from
-            ' upper left to lower right.
+            ' The ratios below take the box's width and height, so the box may be dragged in any
+            ' direction.
             Pos1 = PictureBox1.PointToClient(startPoint)                        '左上
             Pos2 = PictureBox1.PointToClient(endPoint)                          '右下
 
@@ -560,8 +570,8 @@ Public Class FormGraphMenInside2
 
             ' The larger ratio is used so the whole box fits. Example: a 200×100 box in an 800×600
             ' picture gives 0.25 and 0.167. Mratio is 0.25 and the scale grows fourfold.
-            Dim ratx As Double = (Pos2.X - Pos1.X) / Pwidth
-            Dim raty As Double = (Pos2.Y - Pos1.Y) / Pheight
+            Dim ratx As Double = Math.Abs(Pos2.X - Pos1.X) / Pwidth
+            Dim raty As Double = Math.Abs(Pos2.Y - Pos1.Y) / Pheight
             Dim Mratio As Double
             If ratx > raty Then
                 Mratio = ratx

@@ -33,6 +33,7 @@ Public Class FormGraphMentori
     Dim endPoint As Point
     Dim Pos1 As Point
     Dim Pos2 As Point
+    Dim isMsg As Boolean = False
 
     Private Sub FormGraphMentori_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
 
@@ -112,9 +113,12 @@ Public Class FormGraphMentori
                 zahyokei(nxtPen)
             End If
             ncplot20()
+            isMsg = False
 
         Catch ex As Exception
-            MsgBox(ex.Message)
+            ' Paint runs this too, and a box over the picture makes it paint again, so an error
+            ' is shown once until a plot succeeds.
+            If Not isMsg Then isMsg = True : MsgBox(ex.Message)
         End Try
     End Sub
 
@@ -181,6 +185,7 @@ Public Class FormGraphMentori
         pp(4).Z = 0
         DispModule.FilPolygn(Brushes.Pink, pp)
 
+        myPenC.Dispose()
         myPenC = New Pen(Color.Magenta, 2)
         dat(1) = -CommonModule.LengX
         dat(2) = CommonModule.StartY
@@ -196,6 +201,7 @@ Public Class FormGraphMentori
 
         GoLinP(lk1.EP, -CommonModule.LengX, lk2.EP, -CommonModule.LengX)
         GoLinP(lk2.SP, 0.0, lk1.SP, 0.0)
+        myPenC.Dispose()
         myPenC = New Pen(Color.Yellow, 1)
 
         myPen.color = Color.White
@@ -220,45 +226,48 @@ Public Class FormGraphMentori
         ' an exception, which MentoriPlot shows in a message box. dat is not cleared between
         ' records, so a shorter line leaves earlier values in place.
         Ssr = New StreamReader(CommonModule.Curdr + "\File10")
+        Try
 
-        myPen.color = Color.Cyan    'シアン
-        myPen.width = 1
-        myPenD.color = Color.Yellow
-        myPenD.width = 1
+            myPen.color = Color.Cyan    'シアン
+            myPen.width = 1
+            myPenD.color = Color.Yellow
+            myPenD.width = 1
 
-        Do
-            datstr = Ssr.ReadLine()
-            If datstr Is Nothing Then Exit Do
-            nd = CInt(datstr)
-            If nd = -9999 Then Exit Do      '通常このデータで終わり
+            Do
+                datstr = Ssr.ReadLine()
+                If datstr Is Nothing Then Exit Do
+                nd = CInt(datstr)
+                If nd = -9999 Then Exit Do      '通常このデータで終わり
 
-            datstr = Ssr.ReadLine
-            Dim vals As String() = datstr.Split(New Char() {" "c})
-            ip = 0
-            For Each s As String In vals
-                ip = ip + 1
-                dat(ip) = CDbl(s)
-            Next
+                datstr = Ssr.ReadLine
+                Dim vals As String() = datstr.Split(New Char() {" "c})
+                ip = 0
+                For Each s As String In vals
+                    ip = ip + 1
+                    dat(ip) = CDbl(s)
+                Next
 
-            If nd = 1011 Or nd = 1012 Then      'ＮＣラインと黄色の線
-                DispModule.movf2(3, dat, 4, krad, 1)
-                If nd = 1011 Then
-                    GoLine(dat, krad)
-                Else
-                    GoLineD(dat, krad)
+                If nd = 1011 Or nd = 1012 Then      'ＮＣラインと黄色の線
+                    DispModule.movf2(3, dat, 4, krad, 1)
+                    If nd = 1011 Then
+                        GoLine(dat, krad)
+                    Else
+                        GoLineD(dat, krad)
+                    End If
+                ElseIf nd = 1013 Then
+                    pltArr(dat)
+                ElseIf nd = 1014 And icir Then
+                    dspCir(dat)
+                ElseIf nd = -9988 Then
+                    dspArc(dat)
                 End If
-            ElseIf nd = 1013 Then
-                pltArr(dat)
-            ElseIf nd = 1014 And icir Then
-                dspCir(dat)
-            ElseIf nd = -9988 Then
-                dspArc(dat)
-            End If
 
-        Loop While Not datstr Is Nothing
+            Loop While Not datstr Is Nothing
 
 
-        Ssr.Close()
+        Finally
+            Ssr.Close()
+        End Try
     End Sub
 
     Private Sub ToolXY_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ToolXY.Click
@@ -427,6 +436,7 @@ Public Class FormGraphMentori
         ' Screen coordinates, because DrawReversibleFrame draws on the screen. The start point is
         ' recorded for any button, but only the left button starts a drag.
         startPoint = c.PointToScreen(New Point(e.X, e.Y))
+        endPoint = New Point(0, 0)
     End Sub
 
     '選択した領域背景色
@@ -480,8 +490,8 @@ Public Class FormGraphMentori
             Dim x1 As Integer = CInt(Pwidth / 2)
             Dim y1 As Integer = CInt(Pheight / 2)
 
-            Dim xzr As Double = CDbl(Pos2.X - Pos1.X) / CDbl(Pwidth)       '倍率
-            Dim yzr As Double = CDbl(Pos2.Y - Pos1.Y) / CDbl(Pheight)      '倍率
+            Dim xzr As Double = CDbl(Math.Abs(Pos2.X - Pos1.X)) / CDbl(Pwidth)       '倍率
+            Dim yzr As Double = CDbl(Math.Abs(Pos2.Y - Pos1.Y)) / CDbl(Pheight)      '倍率
 
             ' The larger ratio is kept, so the whole box fits in the picture. For example, a
             ' 477x180 box in a 953x719 picture gives 0.5 and about 0.25; 0.5 is kept and Scal

@@ -23,6 +23,7 @@ Public Class FormGraphUmizo
     Dim startPoint As Point
     Dim endPoint As Point
     Dim Pos1, Pos2 As Point
+    Dim isMsg As Boolean = False
 
     Private Sub FormGraphMentori_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         icl = True
@@ -110,9 +111,12 @@ Public Class FormGraphUmizo
             End If
 
             ncplot20()
+            isMsg = False
 
         Catch ex As Exception
-            MsgBox(ex.Message)
+            ' Paint runs this too, and a box over the picture makes it paint again, so an error
+            ' is shown once until a plot succeeds.
+            If Not isMsg Then isMsg = True : MsgBox(ex.Message)
         End Try
 
 
@@ -234,6 +238,7 @@ Public Class FormGraphUmizo
 
         Call FilPolygn(Brushes.Pink, Pnta)
 
+        myPenC.Dispose()
         myPenC = New System.Drawing.Pen(Drawing.Color.Magenta, 2)
 
         xyz(1) = 0
@@ -258,6 +263,7 @@ Public Class FormGraphUmizo
         Call GoLinL(ldn, 0.0, 0.0)
 
         ' myPenC is set back to yellow 1 px, so later drawing with it is not magenta.
+        myPenC.Dispose()
         myPenC = New System.Drawing.Pen(Drawing.Color.Yellow, 1)
 
     End Sub
@@ -273,59 +279,62 @@ Public Class FormGraphUmizo
         Dim Pnts(3) As Double
 
         Ssr = New System.IO.StreamReader(Curdr & "\File10")
+        Try
 
-        myPen.color = color.cyan
-        myPen.width = 1
+            myPen.color = color.cyan
+            myPen.width = 1
 
-        myPenD.color = color.yellow
-        myPenD.width = 1
+            myPenD.color = color.yellow
+            myPenD.width = 1
 
-        ' File10 holds pairs of lines: a code, then its values separated by single spaces. The
-        ' pairs end at -9999 or at end of file. Two spaces in a row give an empty word, and CDbl
-        ' then throws.
-        Do
-            code = Ssr.ReadLine()
-            If code Is Nothing Then Exit Do
-            cod = CInt(code)
-            If cod = -9999 Then Exit Do
-            code = Ssr.ReadLine()
+            ' File10 holds pairs of lines: a code, then its values separated by single spaces. The
+            ' pairs end at -9999 or at end of file. Two spaces in a row give an empty word, and CDbl
+            ' then throws.
+            Do
+                code = Ssr.ReadLine()
+                If code Is Nothing Then Exit Do
+                cod = CInt(code)
+                If cod = -9999 Then Exit Do
+                code = Ssr.ReadLine()
 
-            Dim words() As String = code.Split(" "c)
-            nendt = 0
-            For Each word As String In words
-                nendt += 1
-                ' VAR is filled from index 1 and holds at most 10 values. It is not cleared, so
-                ' entries past this record's count keep the previous record's values.
-                VAR(nendt) = CDbl(word)
+                Dim words() As String = code.Split(" "c)
+                nendt = 0
+                For Each word As String In words
+                    nendt += 1
+                    ' VAR is filled from index 1 and holds at most 10 values. It is not cleared, so
+                    ' entries past this record's count keep the previous record's values.
+                    VAR(nendt) = CDbl(word)
 
-            Next
+                Next
 
-            If cod = 1011 Or cod = 1012 Then
+                If cod = 1011 Or cod = 1012 Then
 
-                Call movf2(3, VAR, 4, Pnts, 1)
+                    Call movf2(3, VAR, 4, Pnts, 1)
 
-                If cod = 1011 Then
-                    Call GoLine(VAR, Pnts)
+                    If cod = 1011 Then
+                        Call GoLine(VAR, Pnts)
 
-                Else  '1012
-                    Call GoLineD(VAR, Pnts)
+                    Else  '1012
+                        Call GoLineD(VAR, Pnts)
+
+                    End If
+
+                ElseIf cod = 1013 Then
+                    Call pltArr(VAR)
+
+                ElseIf cod = 1014 And icir Then
+                    Call dspCir(VAR)
+
+                ElseIf cod = -9988 Then
+                    Call dspArc(VAR)
 
                 End If
 
-            ElseIf cod = 1013 Then
-                Call pltArr(VAR)
+            Loop Until code Is Nothing
 
-            ElseIf cod = 1014 And icir Then
-                Call dspCir(VAR)
-
-            ElseIf cod = -9988 Then
-                Call dspArc(VAR)
-
-            End If
-
-        Loop Until code Is Nothing
-
-        Ssr.Close()
+        Finally
+            Ssr.Close()
+        End Try
 
     End Sub
 
@@ -502,6 +511,7 @@ Public Class FormGraphUmizo
 
         Dim c As Control = CType(sender, Control)
         startPoint = c.PointToScreen(New Point(e.X, e.Y))
+        endPoint = New Point(0, 0)
 
 
     End Sub
@@ -549,7 +559,8 @@ Public Class FormGraphUmizo
             ' An empty rectangle makes the first erase of the next drag draw nothing.
             theRectangle = New Rectangle(0, 0, 0, 0)
 
-            ' (0,0) serves as "no drag"; both points are reset to it after each zoom.
+            ' (0,0) serves as "no drag"; endPoint is reset to it at each press and both points
+            ' after each zoom.
             If startPoint.X = 0 And startPoint.Y = 0 Then Exit Sub
             If endPoint.X = 0 And endPoint.Y = 0 Then Exit Sub
             ' Drags under 10 pixels in either direction count as clicks and leave the view
@@ -568,8 +579,8 @@ Public Class FormGraphUmizo
             Dim xpos As Integer = CInt(Pwidth / 2.0)
             Dim ypos As Integer = CInt(Pheight / 2.0)
 
-            Dim scalx As Double = (Pos2.X - Pos1.X) / Pwidth
-            Dim scaly As Double = (Pos2.Y - Pos1.Y) / Pheight
+            Dim scalx As Double = Math.Abs(Pos2.X - Pos1.X) / Pwidth
+            Dim scaly As Double = Math.Abs(Pos2.Y - Pos1.Y) / Pheight
             Dim scalMax As Double
             ' The larger ratio is used so the whole box fits. Example: a 300 by 100 box in a 900
             ' by 700 picture gives 0.333 and 0.143, so Scal triples.
