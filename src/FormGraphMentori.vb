@@ -490,8 +490,8 @@ Public Class FormGraphMentori
             Dim x1 As Integer = CInt(Pwidth / 2)
             Dim y1 As Integer = CInt(Pheight / 2)
 
-            Dim xzr As Double = CDbl(Math.Abs(Pos2.X - Pos1.X)) / CDbl(Pwidth)       '倍率
-            Dim yzr As Double = CDbl(Math.Abs(Pos2.Y - Pos1.Y)) / CDbl(Pheight)      '倍率
+            Dim xzr As Double = Math.Abs(Pos2.X - Pos1.X) / Pwidth       '倍率
+            Dim yzr As Double = Math.Abs(Pos2.Y - Pos1.Y) / Pheight      '倍率
 
             ' The larger ratio is kept, so the whole box fits in the picture. For example, a
             ' 477x180 box in a 953x719 picture gives 0.5 and about 0.25; 0.5 is kept and Scal

@@ -153,8 +153,8 @@ Public Class FormInside2B
 
         ' The path is rebuilt from the boxes each time validation runs, so the display and time
         ' buttons use the current folder and file names.
-        FilePath = CStr(txtDir.Text) + "\" + CStr(txtFile.Text)
-        FilePath2 = CStr(txtDir.Text) + "\" + CStr(txtFile2.Text)
+        FilePath = txtDir.Text + "\" + txtFile.Text
+        FilePath2 = txtDir.Text + "\" + txtFile2.Text
 
         ' The stock outline extends 30 past each wall in X and spans the Y start to the Y end.
         Kozai = New Box(-XHaba / 2.0# - 30.0#, StartY, XHaba / 2.0# + 30.0#, EndY)
@@ -772,7 +772,7 @@ Public Class FormInside2B
         End If
         ' The path is built here without analysis, so a file can be edited even while other inputs
         ' are invalid.
-        FilePath2 = CStr(txtDir.Text) + "\" + CStr(txtFile2.Text)
+        FilePath2 = txtDir.Text + "\" + txtFile2.Text
         ' The quotes keep a path with spaces as one argument. With Wait set to False the editor
         ' opens and this returns at once.
         Shell(UseEditor + " """ + FilePath2 + """ ", AppWinStyle.NormalFocus, False, -1)
@@ -790,7 +790,7 @@ Public Class FormInside2B
             End If
             Exit Sub
         End If
-        FilePath = CStr(txtDir.Text) + "\" + CStr(txtFile.Text)
+        FilePath = txtDir.Text + "\" + txtFile.Text
         Shell(UseEditor + " """ + FilePath + """ ", AppWinStyle.NormalFocus, False, -1)
 
 

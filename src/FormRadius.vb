@@ -302,7 +302,7 @@ Public Class FormRadius
                         Else
                             writer.WriteLine("Y" & Format(StartY, "0.000"))
                         End If
-                        mz = CInt(mz * -1)
+                        mz = mz * -1
                     End If
                     'カットエンドチェック
                     If mm = 1 Then Exit Do
@@ -425,7 +425,7 @@ Public Class FormRadius
                     Else
                         writer.WriteLine("Y" & Format(StartY, "0.000"))
                     End If
-                    mz = CInt(mz * -1)
+                    mz = mz * -1
                 End If
                 'カットエンドチェック
                 If mm = 1 Then Exit Do
