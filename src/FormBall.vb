@@ -132,7 +132,7 @@ Public Class FormBall
 
         ''//角度計算
         AngR = Zkirikomi / LengX   ''//Ｒ面とＺ軸角度
-        pai = 3.141592653589793
+        pai = Math.PI
         ' Round to a whole number of passes over the quarter circle, then recompute the step so
         ' exactly nx steps make 90 degrees. For example, LengX 5 and pitch 0.5 give 0.1 rad,
         ' pi/0.2 = 15.71, so nx = 16 and the step becomes pi/32 = 0.0982 rad. CInt rounds halves

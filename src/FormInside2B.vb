@@ -20,9 +20,9 @@ Public Class FormInside2B
            txtDia.Text = "" Or txtFeed.Text = "" Or txtSpeed.Text = "" Or txtNokosi.Text = "" Or txtZkirikomi.Text = "" Or _
            txtDir.Text = "" Or txtFile.Text = "" Or txtFile2.Text = "" Then
             If English Then
-                MsgBox("Fill out the Blank.", 0, "Error!")
+                MsgBox("Fill out the Blank.", MsgBoxStyle.OkOnly, "Error!")
             Else
-                MsgBox("空白の項目があります。空白を埋めてください。", 0, "エラー！")
+                MsgBox("空白の項目があります。空白を埋めてください。", MsgBoxStyle.OkOnly, "エラー！")
             End If
             Return False
         End If
@@ -32,9 +32,9 @@ Public Class FormInside2B
         CutterD = CDbl(txtDia.Text)
         If CutterD <= 0 Then
             If English Then
-                MsgBox("Cutter Diameter is 0 or Minus Value.", 0, "Error!")
+                MsgBox("Cutter Diameter is 0 or Minus Value.", MsgBoxStyle.OkOnly, "Error!")
             Else
-                MsgBox("工具径が入っていないか、マイナスの値が入っています。", 0, "エラー！")
+                MsgBox("工具径が入っていないか、マイナスの値が入っています。", MsgBoxStyle.OkOnly, "エラー！")
             End If
             Return False
         End If
@@ -43,9 +43,9 @@ Public Class FormInside2B
         NokosiRyo = CDbl(txtNokosi.Text)
         If NokosiRyo < 0 Then
             If English Then
-                MsgBox("Remainder is Minus Value. Input Plus Value.", 0, "Error!")
+                MsgBox("Remainder is Minus Value. Input Plus Value.", MsgBoxStyle.OkOnly, "Error!")
             Else
-                MsgBox("残し量に、マイナスの値が入っています。", 0, "エラー！")
+                MsgBox("残し量に、マイナスの値が入っています。", MsgBoxStyle.OkOnly, "エラー！")
             End If
             Return False
         End If
@@ -54,45 +54,45 @@ Public Class FormInside2B
         Speed = CInt(txtSpeed.Text)
         If Feed <= 0 Or Speed <= 0 Then
             If English Then
-                MsgBox("Feed Rate or Spindle Speed is Zero, or Minus Value.", 0, "Error!")
+                MsgBox("Feed Rate or Spindle Speed is Zero, or Minus Value.", MsgBoxStyle.OkOnly, "Error!")
             Else
-                MsgBox("送り速度、または回転数が、０かマイナスです。", 0, "エラー！")
+                MsgBox("送り速度、または回転数が、０かマイナスです。", MsgBoxStyle.OkOnly, "エラー！")
             End If
             Return False
         End If
         Zkirikomi = CDbl(txtZkirikomi.Text)
         If Zkirikomi <= 0 Then
             If English Then
-                MsgBox("Z Down Value is 0 or Minus Value.", 0, "Error!")
+                MsgBox("Z Down Value is 0 or Minus Value.", MsgBoxStyle.OkOnly, "Error!")
             Else
-                MsgBox("Ｚ切り込み量が、０かマイナスです。", 0, "エラー！")
+                MsgBox("Ｚ切り込み量が、０かマイナスです。", MsgBoxStyle.OkOnly, "エラー！")
             End If
             Return False
         End If
         RapidZ = CDbl(txtZrapid.Text)
         If RapidZ <= 0 Then
             If English Then
-                MsgBox("Rapid Move Z Height is 0 or Minus Value.", 0, "Error!")
+                MsgBox("Rapid Move Z Height is 0 or Minus Value.", MsgBoxStyle.OkOnly, "Error!")
             Else
-                MsgBox("早送り高さ＞０ で入力してください。", 0, "エラー！")
+                MsgBox("早送り高さ＞０ で入力してください。", MsgBoxStyle.OkOnly, "エラー！")
             End If
             Return False
         End If
         XHaba = CDbl(txtXHaba.Text)
         If XHaba <= 0 Then
             If English Then
-                MsgBox("Width Length is 0 or Minus Value.", 0, "Error!")
+                MsgBox("Width Length is 0 or Minus Value.", MsgBoxStyle.OkOnly, "Error!")
             Else
-                MsgBox("幅の長さが入っていないか、マイナスの値が入っています。", 0, "エラー！")
+                MsgBox("幅の長さが入っていないか、マイナスの値が入っています。", MsgBoxStyle.OkOnly, "エラー！")
             End If
             Return False
         End If
         Depth = CDbl(txtDepth.Text)
         If Depth <= 0 Then
             If English Then
-                MsgBox("Cutting Depth of Material is 0 or Minus Value.", 0, "Error!")
+                MsgBox("Cutting Depth of Material is 0 or Minus Value.", MsgBoxStyle.OkOnly, "Error!")
             Else
-                MsgBox("切削深さが入っていないか、マイナス値が入っています。", 0, "エラー！")
+                MsgBox("切削深さが入っていないか、マイナス値が入っています。", MsgBoxStyle.OkOnly, "エラー！")
             End If
             Return False
         End If
@@ -100,25 +100,25 @@ Public Class FormInside2B
         CornerRad = CDbl(txtRad.Text)
         If CornerRad < 0 Then
             If English Then
-                MsgBox("Corner Radius is Minus Value.", 0, "Error!")
+                MsgBox("Corner Radius is Minus Value.", MsgBoxStyle.OkOnly, "Error!")
             Else
-                MsgBox("コーナー半径にマイナスの値が入っています。", 0, "エラー！")
+                MsgBox("コーナー半径にマイナスの値が入っています。", MsgBoxStyle.OkOnly, "エラー！")
             End If
             Return False
         ElseIf CornerRad < CutR2 + NokosiRyo Then
             If English Then
-                MsgBox("Corner Radius is less than Cutter R + Remainder.", 0, "Error!")
+                MsgBox("Corner Radius is less than Cutter R + Remainder.", MsgBoxStyle.OkOnly, "Error!")
             Else
-                MsgBox("コーナー半径が、工具半径＋残し量 より小さいです。", 0, "エラー！")
+                MsgBox("コーナー半径が、工具半径＋残し量 より小さいです。", MsgBoxStyle.OkOnly, "エラー！")
             End If
             Return False
         End If
         ' The ball plus remainder on both walls must fit in the width.
         If XHaba < CutterD + 2.0# * NokosiRyo Then
             If English Then
-                MsgBox("This cutter added remainder can't enter the Width.", 0, "Error!")
+                MsgBox("This cutter added remainder can't enter the Width.", MsgBoxStyle.OkOnly, "Error!")
             Else
-                MsgBox("工具に残し量を加えると、指定された幅に入りません。", 0, "エラー！")
+                MsgBox("工具に残し量を加えると、指定された幅に入りません。", MsgBoxStyle.OkOnly, "エラー！")
             End If
             Return False
         End If
@@ -601,9 +601,9 @@ Public Class FormInside2B
             sw.Close()
         Catch ex As Exception
             If English Then
-                MsgBox(Curdr & "RMenInside2B.ini file is can't Write." + vbCrLf + ex.Message, 0, "Error!")
+                MsgBox(Curdr & "RMenInside2B.ini file is can't Write." + vbCrLf + ex.Message, MsgBoxStyle.OkOnly, "Error!")
             Else
-                MsgBox(Curdr & "RMenInside2B.iniファイルが書き込めません。" + vbCrLf + ex.Message, 0, "エラー！")
+                MsgBox(Curdr & "RMenInside2B.iniファイルが書き込めません。" + vbCrLf + ex.Message, MsgBoxStyle.OkOnly, "エラー！")
             End If
         End Try
     End Sub
@@ -764,9 +764,9 @@ Public Class FormInside2B
     Private Sub btnEditC_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnEditC.Click
         If txtDir.Text = "" Or txtFile2.Text = "" Then
             If English Then
-                MsgBox("Fill out the Directory & FileName.", 0, "Error!")
+                MsgBox("Fill out the Directory & FileName.", MsgBoxStyle.OkOnly, "Error!")
             Else
-                MsgBox("ディレクトリとファイル名を埋めてください。", 0, "エラー！")
+                MsgBox("ディレクトリとファイル名を埋めてください。", MsgBoxStyle.OkOnly, "エラー！")
             End If
             Exit Sub
         End If
@@ -784,9 +784,9 @@ Public Class FormInside2B
     Private Sub btnEdit_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnEdit.Click
         If txtDir.Text = "" Or txtFile.Text = "" Then
             If English Then
-                MsgBox("Fill out the Directory & FileName.", 0, "Error!")
+                MsgBox("Fill out the Directory & FileName.", MsgBoxStyle.OkOnly, "Error!")
             Else
-                MsgBox("ディレクトリとファイル名を埋めてください。", 0, "エラー！")
+                MsgBox("ディレクトリとファイル名を埋めてください。", MsgBoxStyle.OkOnly, "エラー！")
             End If
             Exit Sub
         End If

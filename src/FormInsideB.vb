@@ -24,9 +24,9 @@ Public Class FormInsideB
                    txtSpeed.Text = "" Or txtNokosi.Text = "" Or txtZkirikomi.Text = "" Or _
                    txtDir.Text = "" Or txtFile.Text = "" Or txtFile2.Text = "" Then
             If English Then
-                MsgBox("Fill out the Blank.", 0, "Error!")
+                MsgBox("Fill out the Blank.", MsgBoxStyle.OkOnly, "Error!")
             Else
-                MsgBox("空白の項目があります。空白を埋めてください。", 0, "エラー！")
+                MsgBox("空白の項目があります。空白を埋めてください。", MsgBoxStyle.OkOnly, "エラー！")
             End If
             analysis = False
             Exit Function
@@ -35,9 +35,9 @@ Public Class FormInsideB
         CutterD = CDbl(txtDia.Text)
         If CutterD <= 0 Then
             If English Then
-                MsgBox("Cutter Diameter is 0 or Minus Value.", 0, "Error!")
+                MsgBox("Cutter Diameter is 0 or Minus Value.", MsgBoxStyle.OkOnly, "Error!")
             Else
-                MsgBox("工具径が入っていないか、マイナスの値が入っています。", 0, "エラー！")
+                MsgBox("工具径が入っていないか、マイナスの値が入っています。", MsgBoxStyle.OkOnly, "エラー！")
             End If
             analysis = False
             Exit Function
@@ -46,9 +46,9 @@ Public Class FormInsideB
         NokosiRyo = CDbl(txtNokosi.Text)
         If NokosiRyo < 0 Then
             If English Then
-                MsgBox("Remainder is Minus Value. Input Plus Value.", 0, "Error!")
+                MsgBox("Remainder is Minus Value. Input Plus Value.", MsgBoxStyle.OkOnly, "Error!")
             Else
-                MsgBox("残し量に、マイナスの値が入っています。", 0, "エラー！")
+                MsgBox("残し量に、マイナスの値が入っています。", MsgBoxStyle.OkOnly, "エラー！")
             End If
             analysis = False
             Exit Function
@@ -59,9 +59,9 @@ Public Class FormInsideB
         Speed = CInt(txtSpeed.Text)
         If Feed <= 0 Or Speed <= 0 Then
             If English Then
-                MsgBox("Feed Rate or Spindle Speed is Zero, or Minus Value.", 0, "Error!")
+                MsgBox("Feed Rate or Spindle Speed is Zero, or Minus Value.", MsgBoxStyle.OkOnly, "Error!")
             Else
-                MsgBox("送り速度、または回転数が、０かマイナスです。", 0, "エラー！")
+                MsgBox("送り速度、または回転数が、０かマイナスです。", MsgBoxStyle.OkOnly, "エラー！")
             End If
             analysis = False
             Exit Function
@@ -69,9 +69,9 @@ Public Class FormInsideB
         Zkirikomi = CDbl(txtZkirikomi.Text)
         If Zkirikomi <= 0 Then
             If English Then
-                MsgBox("Z Down Value is 0 or Minus Value.", 0, "Error!")
+                MsgBox("Z Down Value is 0 or Minus Value.", MsgBoxStyle.OkOnly, "Error!")
             Else
-                MsgBox("Ｚ切り込み量が、０かマイナスです。", 0, "エラー！")
+                MsgBox("Ｚ切り込み量が、０かマイナスです。", MsgBoxStyle.OkOnly, "エラー！")
             End If
             analysis = False
             Exit Function
@@ -80,9 +80,9 @@ Public Class FormInsideB
         RapidZ = CDbl(txtZrapid.Text)
         If RapidZ <= 0 Then
             If English Then
-                MsgBox("Rapid Move Z Height is 0 or Minus Value.", 0, "Error!")
+                MsgBox("Rapid Move Z Height is 0 or Minus Value.", MsgBoxStyle.OkOnly, "Error!")
             Else
-                MsgBox("早送り高さ＞０ で入力してください。", 0, "エラー！")
+                MsgBox("早送り高さ＞０ で入力してください。", MsgBoxStyle.OkOnly, "エラー！")
             End If
             analysis = False
             Exit Function
@@ -91,9 +91,9 @@ Public Class FormInsideB
         XHaba = CDbl(txtXHaba.Text)
         If XHaba <= 0 Then
             If English Then
-                MsgBox("Width Length is 0 or Minus Value.", 0, "Error!")
+                MsgBox("Width Length is 0 or Minus Value.", MsgBoxStyle.OkOnly, "Error!")
             Else
-                MsgBox("幅の長さが入っていないか、マイナスの値が入っています。", 0, "エラー！")
+                MsgBox("幅の長さが入っていないか、マイナスの値が入っています。", MsgBoxStyle.OkOnly, "エラー！")
             End If
             analysis = False
             Exit Function
@@ -101,9 +101,9 @@ Public Class FormInsideB
         Depth = CDbl(txtDepth.Text)
         If Depth <= 0 Then
             If English Then
-                MsgBox("Cutting Depth of Material is 0 or Minus Value.", 0, "Error!")
+                MsgBox("Cutting Depth of Material is 0 or Minus Value.", MsgBoxStyle.OkOnly, "Error!")
             Else
-                MsgBox("切削深さが入っていないか、マイナス値が入っています。", 0, "エラー！")
+                MsgBox("切削深さが入っていないか、マイナス値が入っています。", MsgBoxStyle.OkOnly, "エラー！")
             End If
             analysis = False
             Exit Function
@@ -111,9 +111,9 @@ Public Class FormInsideB
         CornerRad = CDbl(txtRad.Text)
         If CornerRad < 0 Then
             If English Then
-                MsgBox("Corner Radius is Minus Value.", 0, "Error!")
+                MsgBox("Corner Radius is Minus Value.", MsgBoxStyle.OkOnly, "Error!")
             Else
-                MsgBox("コーナー半径にマイナスの値が入っています。", 0, "エラー！")
+                MsgBox("コーナー半径にマイナスの値が入っています。", MsgBoxStyle.OkOnly, "エラー！")
             End If
             analysis = False
             Exit Function
@@ -123,9 +123,9 @@ Public Class FormInsideB
         ' tighter than that. Example: a 6 mm ball with 0.2 remainder needs CornerRad >= 3.2.
         If CornerRad < CutR2 + NokosiRyo Then
             If English Then
-                MsgBox("Corner Radius is less than Cutter R + Remainder.", 0, "Error!")
+                MsgBox("Corner Radius is less than Cutter R + Remainder.", MsgBoxStyle.OkOnly, "Error!")
             Else
-                MsgBox("コーナー半径が、工具半径＋残し量 より小さいです。", 0, "エラー！")
+                MsgBox("コーナー半径が、工具半径＋残し量 より小さいです。", MsgBoxStyle.OkOnly, "エラー！")
             End If
             analysis = False
             Exit Function
@@ -571,9 +571,9 @@ Public Class FormInsideB
             sw.Close()
         Catch ex As Exception
             If English Then
-                MsgBox(Curdr & "RMenInsideB.ini file is can't Write." & vbCrLf + ex.Message, 0, "Error!")
+                MsgBox(Curdr & "RMenInsideB.ini file is can't Write." & vbCrLf + ex.Message, MsgBoxStyle.OkOnly, "Error!")
             Else
-                MsgBox(Curdr & "RMenInsideB.iniファイルが書き込めません。" & vbCrLf + ex.Message, 0, "エラー！")
+                MsgBox(Curdr & "RMenInsideB.iniファイルが書き込めません。" & vbCrLf + ex.Message, MsgBoxStyle.OkOnly, "エラー！")
             End If
         End Try
     End Sub
@@ -745,9 +745,9 @@ Public Class FormInsideB
     Private Sub btnEditC_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnEditC.Click
         If txtDir.Text = "" Or txtFile2.Text = "" Then
             If English Then
-                MsgBox("Fill out the Directory & FileName.", 0, "Error!")
+                MsgBox("Fill out the Directory & FileName.", MsgBoxStyle.OkOnly, "Error!")
             Else
-                MsgBox("ディレクトリとファイル名を埋めてください。", 0, "エラー！")
+                MsgBox("ディレクトリとファイル名を埋めてください。", MsgBoxStyle.OkOnly, "エラー！")
             End If
             Exit Sub
         End If
@@ -762,9 +762,9 @@ Public Class FormInsideB
     Private Sub btnEdit_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnEdit.Click
         If txtDir.Text = "" Or txtFile.Text = "" Then
             If English Then
-                MsgBox("Fill out the Directory & FileName.", 0, "Error!")
+                MsgBox("Fill out the Directory & FileName.", MsgBoxStyle.OkOnly, "Error!")
             Else
-                MsgBox("ディレクトリとファイル名を埋めてください。", 0, "エラー！")
+                MsgBox("ディレクトリとファイル名を埋めてください。", MsgBoxStyle.OkOnly, "エラー！")
             End If
             Exit Sub
         End If

@@ -129,7 +129,7 @@ Partial Public Class FormInsideR
             End If
             FilePath = .txtDir.Text & "\" & .txtFile.Text
             FilePath2 = .txtDir.Text & "\" & .txtFile2.Text
-            pai = 3.141592653589793
+            pai = Math.PI
             ' Ball radius plus the remainder, so every pass keeps NokosiRyo off the contour.
             CutterR = CutR2 + NokosiRyo  '半径
             ' Converts the surface pitch, an arc length, into a step angle in radians. A pitch of

@@ -272,7 +272,7 @@ Public Class FormMain
             ' Closes the reader a failed conversion left open, so the close can write the file.
             If fp IsNot Nothing Then fp.Close()
             ' One message covers both files because a single Try surrounds both reads.
-            MsgBox(Curdr & "\Language.iniまたは、Parameter.iniファイルが読めません。" & Chr(13) & Chr(10) & ex.Message)
+            MsgBox(Curdr & "\Language.iniまたは、Parameter.iniファイルが読めません。" & vbCrLf & ex.Message)
         End Try
 
     End Sub
