@@ -182,7 +182,6 @@ Public Class FormBall
             Dim r As Double
             Dim j As Integer
             Dim k As Integer
-            Dim l As Integer
             Dim cx As Double
             Dim cy As Double
 
@@ -217,7 +216,6 @@ Public Class FormBall
             ' Positions at angle 0 (X = -LengX) at rapid height. The loop starts one step past
             ' that, so the main program never cuts the angle-0 line; the check program does.
             outfile.WriteLine("G00X" + Format(cy, "0.000") + "Y" + Format(StartY, "0.000"))
-            l = 1
             For k = 1 To nx
                 ' Angle-addition step: rotates (RatioCos, RatioSin) by AngR without calling
                 ' Sin/Cos each pass. After nx steps it reaches about (0, 1), with small drift from
@@ -230,7 +228,7 @@ Public Class FormBall
                 x2 = cx * NewCos - LengX - CutR2
                 If way = 1 Then
                     ''//一方向のみ
-                    If l = 1 Then
+                    If k = 1 Then
                         ' The first pass only needs an X move at rapid height. Later passes end at
                         ' EndY with Z raised, so they rapid back to StartY before plunging.
                         outfile.WriteLine("G01X" + Format(cy, "0.000"))
@@ -250,7 +248,6 @@ Public Class FormBall
                     End If
                     j = j * -1
                 End If
-                l = l + 1
 
                 RatioCos = NewCos
                 RatioSin = NewSin

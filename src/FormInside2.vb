@@ -18,7 +18,6 @@ Public Class FormInside2
     ''' shared values the generators and plots read, and returns True.
     ''' </summary>
     Private Function analysis()
-        Dim zflg As Boolean
         If txtZrapid.Text = "" Or txtXHaba.Text = "" Or txtDepth.Text = "" Or _
            txtRad.Text = "" Or txtYstart.Text = "" Or txtYend.Text = "" Or _
            txtDia.Text = "" Or txtCornerR.Text = "" Or txtFeed.Text = "" Or _
@@ -29,8 +28,7 @@ Public Class FormInside2
             Else
                 MsgBox("空白の項目があります。空白を埋めてください。", , "エラー！")
             End If
-            zflg = False
-            analysis = zflg
+            analysis = False
             Exit Function
         End If
 
@@ -41,8 +39,7 @@ Public Class FormInside2
             Else
                 MsgBox("工具径が入っていないか、マイナスの値が入っています。", , "エラー！")
             End If
-            zflg = False
-            analysis = zflg
+            analysis = False
             Exit Function
         End If
 
@@ -56,8 +53,7 @@ Public Class FormInside2
             Else
                 MsgBox("残し量に、マイナスの値が入っています。", , "エラー！")
             End If
-            zflg = False
-            analysis = zflg
+            analysis = False
             Exit Function
         End If
         Corner = CDbl(txtCornerR.Text)
@@ -67,8 +63,7 @@ Public Class FormInside2
             Else
                 MsgBox("コーナーＲが入っていないか、マイナスの値が入っています。", , "エラー！")
             End If
-            zflg = False
-            analysis = zflg
+            analysis = False
             Exit Function
         End If
         ' CInt rounds to the nearest integer, so a feed typed as 0.4 becomes 0 and is rejected
@@ -82,8 +77,7 @@ Public Class FormInside2
             Else
                 MsgBox("送り速度、または回転数が、０かマイナスです。", , "エラー！")
             End If
-            zflg = False
-            analysis = zflg
+            analysis = False
             Exit Function
         End If
 
@@ -94,8 +88,7 @@ Public Class FormInside2
             Else
                 MsgBox("Ｚ切り込み量が、０かマイナスです。", , "エラー！")
             End If
-            zflg = False
-            analysis = zflg
+            analysis = False
             Exit Function
         End If
 
@@ -109,8 +102,7 @@ Public Class FormInside2
             Else
                 MsgBox("０＜標準切削幅＜最大切削幅　で入力してください。", , "エラー！")
             End If
-            zflg = False
-            analysis = zflg
+            analysis = False
             Exit Function
         End If
 
@@ -121,8 +113,7 @@ Public Class FormInside2
             Else
                 MsgBox("Ｒ面ピッチが入っていないか、マイナスの値が入っています。", , "エラー！")
             End If
-            zflg = False
-            analysis = zflg
+            analysis = False
             Exit Function
         End If
 
@@ -133,8 +124,7 @@ Public Class FormInside2
             Else
                 MsgBox("早送り高さ＞０ で入力してください。", , "エラー！")
             End If
-            zflg = False
-            analysis = zflg
+            analysis = False
             Exit Function
         End If
 
@@ -145,8 +135,7 @@ Public Class FormInside2
             Else
                 MsgBox("幅の長さが入っていないか、マイナスの値が入っています。", , "エラー！")
             End If
-            zflg = False
-            analysis = zflg
+            analysis = False
             Exit Function
         End If
 
@@ -157,8 +146,7 @@ Public Class FormInside2
             Else
                 MsgBox("切削深さが入っていないか、マイナス値が入っています。", , "エラー！")
             End If
-            zflg = False
-            analysis = zflg
+            analysis = False
             Exit Function
         End If
 
@@ -170,8 +158,7 @@ Public Class FormInside2
             Else
                 MsgBox("コーナー半径にマイナスの値が入っています。", , "エラー！")
             End If
-            zflg = False
-            analysis = zflg
+            analysis = False
             Exit Function
         End If
 
@@ -183,8 +170,7 @@ Public Class FormInside2
             Else
                 MsgBox("この工具では、指定された幅とコーナー半径の切削ができません。", , "エラー！")
             End If
-            zflg = False
-            analysis = zflg
+            analysis = False
             Exit Function
         End If
 
@@ -220,8 +206,7 @@ Public Class FormInside2
 
         ' Box spanning 30 mm beyond each wall in X and from the Y start to the Y end.
         Kozai = New Box(-XHaba / 2 - 30.0, StartY, XHaba / 2 + 30.0, EndY)
-        zflg = True
-        analysis = zflg
+        analysis = True
     End Function
 
     ''' <summary>

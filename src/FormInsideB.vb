@@ -174,7 +174,7 @@ Public Class FormInsideB
     ''' values analysis() just set.
     ''' </summary>
     Private Sub btnExe_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnExe.Click
-        Dim Tlength(6), b, x, z, i, j, k, dx, dz, rr, hr As Double
+        Dim b, x, z, i, j, k, dx, dz, rr, hr As Double
         Dim y, nc, ia, code, nx2 As Integer
         Dim ax, az, iar, ib As Double
 

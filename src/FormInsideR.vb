@@ -749,7 +749,7 @@ Partial Public Class FormInsideR
         ' Built from the current text rather than through analysis, so editing works without full
         ' validation.
         FilePath2 = txtDir.Text & "\" & txtFile2.Text
-        Shell(UseEditor & " " & """" & FilePath2 & """" & " " & "", AppWinStyle.NormalFocus)
+        Shell(UseEditor & " " & """" & FilePath2 & """" & " ", AppWinStyle.NormalFocus)
     End Sub
 
     Private Sub btnEdit_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles btnEdit.Click
@@ -762,7 +762,7 @@ Partial Public Class FormInsideR
             Exit Sub
         End If
         FilePath = txtDir.Text & "\" & txtFile.Text
-        Shell(UseEditor & " " & """" & FilePath & """" & " " & "", AppWinStyle.NormalFocus)
+        Shell(UseEditor & " " & """" & FilePath & """" & " ", AppWinStyle.NormalFocus)
     End Sub
 
     Private Sub BtnTimeA_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles BtnTimeA.Click

@@ -165,7 +165,7 @@ Public Class FormRadius
     End Function
 
     Private Sub btnExe_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnExe.Click
-        Dim A, B, I, J, K, L, M, N, O, P, Q, R, T, U As Double
+        Dim A, B, I, J, K, L, M, O, P, Q, R, T, U As Double
         Dim wX, kout As Double
         Dim kx As Integer
         Dim kz As Integer
@@ -214,7 +214,6 @@ Public Class FormRadius
             ' with corner 2 gives 3.
             J = CutR2 - Corner
             T = A
-            N = kout
             ' The approach X clears the stock by the X distance.
             Q = kout + RapidXplus
 
@@ -249,7 +248,7 @@ Public Class FormRadius
                 L = A * I + J - LengX
                 M = A * B - Corner - LengX
                 ' O is the X width to clear at this level, from the start X down to the arc.
-                O = N - L
+                O = kout - L
 
                 '１番上のＺ位置及びＹ開始位置に移動
                 writer.WriteLine("G00" & "X" & Format(Q, "0.000") & "Y" & Format(StartY, "0.000"))
@@ -275,7 +274,7 @@ Public Class FormRadius
                     R = O / mm
                 End If
                 mz = 1
-                wX = N - R
+                wX = kout - R
 
                 kx = 1
                 ' The 0.01 tolerance keeps the last pass at L from being lost to rounding after
@@ -373,7 +372,7 @@ Public Class FormRadius
             I = Math.Sqrt(1 - B * B)
             L = A * I + J - LengX
             M = A * B - Corner - LengX
-            O = N - L
+            O = kout - L
 
             ' P is the Z of the lowest roughing level, the same T = A - (kz - 1) * Z used by the
             ' last main pass.
@@ -404,7 +403,7 @@ Public Class FormRadius
                 R = O / mm
             End If
             mz = 1
-            wX = N - R
+            wX = kout - R
             kx = 1
             Do While wX + 0.01 >= L
                 If way = 1 Then
