@@ -19,7 +19,6 @@ Public Class FormGraphMenInside
     Dim angL(6) As Double
     Dim type As Integer
     Dim nxtPen As Pen = New Pen(Color.Silver, 1.0F)
-    Dim myBrush As New SolidBrush(Color.Red)
     '' #### マウス移動用 ####
     Dim isDrag As Boolean
     Dim Pwidth, Pheight As Integer
@@ -71,7 +70,6 @@ Public Class FormGraphMenInside
     Private Sub MentoriPlot(ByVal reset As Integer)
         '
         Try
-            Dim i, j As Integer
             Dim b As Double
             '
             grp.Clear(Color.Black)
@@ -79,9 +77,7 @@ Public Class FormGraphMenInside
             ' yp) is kept, so toggles and repaints do not undo a box zoom.
             If reset = 1 Then
                 MaxMinArea(Area1)
-                i = PictureBox1.Width
-                j = PictureBox1.Height
-                setscale(i, j, 0.9)
+                setscale(PictureBox1.Width, PictureBox1.Height, 0.9)
             End If
             '
             plotKozai()
@@ -116,15 +112,14 @@ Public Class FormGraphMenInside
     End Sub
     Private Sub plotKozai()
         Dim K1(4) As Line
-        Dim K3 As New Line
-        Dim KC1 As New Line
+        Dim K3 As Line
+        Dim KC1 As Line
         Dim pn(4) As Pnt3D
         Dim cir3p(5), ya, h, yb As Double
         '
         myPen.Color = Color.Magenta
         myPen.Width = 2
         For k As Integer = 1 To 4
-            K1(k) = New Line
             pn(k) = New Pnt3D
         Next
         ya = 0.0
@@ -465,7 +460,6 @@ Public Class FormGraphMenInside
             Pheight = PictureBox1.Height
             Dim ipx, ipy As Integer
             Dim rx, ry, rr As Double
-            Dim xm1, ym1 As Integer
             Dim xm2, ym2 As Double
             Dim ox, oy As Integer
 
@@ -483,15 +477,13 @@ Public Class FormGraphMenInside
 
             ox = (Pos1.X + Pos2.X) / 2
             oy = (Pos1.Y + Pos2.Y) / 2
-            xm1 = ox
 
             ' Convert the box center from pixels to model units with the old scale and origin, so
             ' this must run before Scal changes below. Y is flipped because screen Y grows
             ' downward.
-            xm2 = (xm1 - xp) / Scal
-            ym1 = oy
+            xm2 = (ox - xp) / Scal
 
-            ym2 = (yp - ym1) / Scal
+            ym2 = (yp - oy) / Scal
             ' Dividing by the larger box-to-picture ratio makes the whole box fit. A 200 px box on
             ' an 800 px wide picture gives rr = 0.25, so Scal grows four times.
             Scal = Scal / rr

@@ -19,7 +19,6 @@ Public Class FormGraphMenInside2
     Dim angL(6) As Double
     Dim type As Integer
     Dim nxtPen As New Pen(Color.Silver, 1)
-    Dim myBrush As New SolidBrush(Color.Red)
     Dim Pwidth As Integer
     Dim Pheight As Integer
     Dim isDrag As Boolean = False
@@ -87,9 +86,7 @@ Public Class FormGraphMenInside2
             grp.Clear(Color.Black)
             If reset = 1 Then
                 DispModule.MaxMinArea(Area1)
-                Dim pwid As Integer = PictureBox1.Width
-                Dim phei As Integer = PictureBox1.Height
-                DispModule.setscale(pwid, phei, 0.9)
+                DispModule.setscale(PictureBox1.Width, PictureBox1.Height, 0.9)
             End If
 
             Call plotKozai()
@@ -126,7 +123,7 @@ Public Class FormGraphMenInside2
     Private Sub plotKozai()
 
         Dim lpt(4) As Line
-        Dim clnUp As Object = New Line, clnDo As Object = New Line
+        Dim clnUp, clnDo As Line
         Dim sp(4) As Pnt3D
         Dim vx(5) As Double
         Dim espP(4) As Pnt3D
@@ -135,7 +132,6 @@ Public Class FormGraphMenInside2
         myPen.Color = Color.Magenta
         myPen.Width = 2
         For i As Integer = 1 To 4
-            lpt(i) = New Line
             sp(i) = New Pnt3D
             espP(i) = New Pnt3D
         Next
@@ -597,7 +593,6 @@ Public Class FormGraphMenInside2
             ' Cleared so that the next click without a drag exits early.
             startPoint = New Point(0, 0)
             endPoint = New Point(0, 0)
-            Exit Sub
 
         Catch ex As Exception
             MsgBox(ex.Message)

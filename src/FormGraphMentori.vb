@@ -22,7 +22,6 @@ Public Class FormGraphMentori
     Dim type As Integer                 '1:XY  2:XZ  3:YZ
 
     Dim nxtPen As New Pen(Color.Silver, 1)
-    Dim myBrush As New SolidBrush(Color.Red)
 
     Dim Pwidth As Integer               'ピクチャのサイズ
     Dim Pheight As Integer
@@ -90,10 +89,7 @@ Public Class FormGraphMentori
 
             If reset = 1 Then
                 MaxMinArea(Area1)             '領域
-                Dim wid As Integer = PictureBox1.Width
-                Dim hgt As Integer = PictureBox1.Height
-
-                setscale(wid, hgt, 0.9)     '倍率、中央座標　DispModule
+                setscale(PictureBox1.Width, PictureBox1.Height, 0.9)     '倍率、中央座標　DispModule
             End If
 
             plotKozai()
@@ -124,10 +120,10 @@ Public Class FormGraphMentori
 
 
     Private Sub plotKozai()
-        ' Only indices 1 to 4 are used. The Line objects are created before Get4Line fills them.
+        ' Only indices 1 to 4 are used; Get4Line fills them.
         Dim ln4(4) As Line
-        Dim lk1 As Object = New Line
-        Dim lk2 As Object = New Line
+        Dim lk1 As Line
+        Dim lk2 As Line
         Dim pp(4) As Pnt3D
         Dim dat(5) As Double
 
@@ -137,7 +133,6 @@ Public Class FormGraphMentori
 
 
         For i As Integer = 1 To 4
-            ln4(i) = New Line
             pp(i) = New Pnt3D
         Next
 

@@ -16,7 +16,6 @@ Public Class FormGraphUmizo
     Dim angL(6) As Double
     Dim type As Integer
     Dim nxtPen As New Pen(Color.Silver, 1) 'グラフィック用ペン
-    Dim myBrush As New SolidBrush(Color.Red)
     Dim Pwidth, Pheight As Integer
     Dim isDrag As Boolean = False
     Dim theRectangle As New Rectangle(New Point(0, 0), New Size(0, 0))
@@ -79,11 +78,7 @@ Public Class FormGraphUmizo
 
             If reset = 1 Then
                 Call DispModule.MaxMinArea(Area1)
-                ' These locals shadow the Pwidth and Pheight fields, so the fields keep the values
-                ' last set in Load or MouseUp.
-                Dim Pwidth As Integer = PictureBox1.Width
-                Dim Pheight As Integer = PictureBox1.Height
-                Call DispModule.setscale(Pwidth, Pheight, 0.9)
+                Call DispModule.setscale(PictureBox1.Width, PictureBox1.Height, 0.9)
 
             End If
 
@@ -124,7 +119,7 @@ Public Class FormGraphUmizo
 
     Private Sub plotKozai()
 
-        Dim An As New Line, lnR(4) As Line, ldn As New Line
+        Dim An, ldn As Line
         Dim Pnta(4) As Pnt3D
         Dim xyz(5) As Double
         Dim Pnt(4) As Pnt3D
@@ -132,7 +127,6 @@ Public Class FormGraphUmizo
         myPen.Width = 2
 
         For i = 1 To 4
-            lnR(i) = New Line
             Pnta(i) = New Pnt3D
             Pnt(i) = New Pnt3D
         Next i
@@ -270,7 +264,6 @@ Public Class FormGraphUmizo
 
     Private Sub ncplot20()
 
-        Dim i As Integer
         Dim cod As Integer
         Dim nendt As Integer
         Dim code As String
