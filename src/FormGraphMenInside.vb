@@ -31,7 +31,7 @@ Public Class FormGraphMenInside
     '
     '        プロジェクトの測定
     '
-    Private Sub FormGraphMentori_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
+    Private Sub FormGraphMenInside_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         icl = True
         ictr = True
         ixyz = True

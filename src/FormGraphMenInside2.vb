@@ -33,7 +33,7 @@ Public Class FormGraphMenInside2
     Dim Pos2 As Point
     Dim isMsg As Boolean = False
 
-    Private Sub FormGraphMentori_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
+    Private Sub FormGraphMenInside2_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
 
         icl = True
         ictr = True

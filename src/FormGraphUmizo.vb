@@ -24,7 +24,7 @@ Public Class FormGraphUmizo
     Dim Pos1, Pos2 As Point
     Dim isMsg As Boolean = False
 
-    Private Sub FormGraphMentori_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
+    Private Sub FormGraphUmizo_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         icl = True
         ictr = True
         ixyz = True
@@ -159,8 +159,8 @@ Public Class FormGraphUmizo
 
         End If
 
-        Dim cos As Double = 0.0
-        Dim sin As Double = 1.0
+        Dim sinA As Double = 0.0
+        Dim cosA As Double = 1.0
         Dim A, B, minX As Double
 
         If CentZ > 0 Then
@@ -169,16 +169,16 @@ Public Class FormGraphUmizo
             ' at X = 6 * cos 30 = 5.196.
             A = Math.Asin(CentZ / LengX)
             nx = CInt((pai - A * 2) / AngR)
-            cos = Math.Sin(A)
-            sin = Math.Cos(A)
+            sinA = Math.Sin(A)
+            cosA = Math.Cos(A)
 
-            Pnta(1).X = LengX * sin
-            Pnta(2).X = LengX * sin
-            minX = LengX * sin
+            Pnta(1).X = LengX * cosA
+            Pnta(2).X = LengX * cosA
+            minX = LengX * cosA
         Else
             nx = CInt(pai / AngR)
-            cos = 0
-            sin = 1.0
+            sinA = 0
+            cosA = 1.0
             Pnta(1).X = LengX
             Pnta(2).X = LengX
             minX = LengX
@@ -199,10 +199,10 @@ Public Class FormGraphUmizo
         ' below.
         For i = 1 To nx - 1
 
-            ' With cos holding the sine and sin holding the cosine of the current angle, these
-            ' angle-sum formulas advance it by the angle whose cosine and sine are CosG and SinG.
-            A = cos * CosG + sin * SinG
-            B = sin * CosG - cos * SinG
+            ' These angle-sum formulas advance the current angle by the angle whose cosine and sine
+            ' are CosG and SinG.
+            A = sinA * CosG + cosA * SinG
+            B = cosA * CosG - sinA * SinG
 
             Dim X As Double = LengX * B
             Dim Z As Double = CentZ - LengX * A
@@ -217,8 +217,8 @@ Public Class FormGraphUmizo
             Pnta(2).X = Pnta(3).X
             Pnta(2).Z = Pnta(3).Z
 
-            cos = A
-            sin = B
+            sinA = A
+            cosA = B
 
         Next i
 
@@ -511,8 +511,8 @@ Public Class FormGraphUmizo
 
     Private Sub PictureBox1_MouseMove(ByVal sender As System.Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles PictureBox1.MouseMove
 
-        Dim Width As Integer
-        Dim Height As Integer
+        Dim rectWidth As Integer
+        Dim rectHeight As Integer
 
         If isDrag Then
             ' DrawReversibleFrame inverts pixels in screen coordinates, so drawing the old frame
@@ -523,10 +523,10 @@ Public Class FormGraphUmizo
             Dim c As Control = CType(sender, Control)
             endPoint = c.PointToScreen(New Point(e.X, e.Y))
 
-            Width = endPoint.X - startPoint.X
-            Height = endPoint.Y - startPoint.Y
+            rectWidth = endPoint.X - startPoint.X
+            rectHeight = endPoint.Y - startPoint.Y
 
-            theRectangle = New Rectangle(startPoint.X, startPoint.Y, Width, Height)
+            theRectangle = New Rectangle(startPoint.X, startPoint.Y, rectWidth, rectHeight)
             ControlPaint.DrawReversibleFrame(theRectangle, Me.BackColor, FrameStyle.Dashed)
 
         End If
