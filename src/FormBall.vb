@@ -178,12 +178,12 @@ Public Class FormBall
             Dim RatioSin As Double
             Dim NewCos As Double
             Dim NewSin As Double
-            Dim x2 As Double
+            Dim z As Double
             Dim r As Double
             Dim j As Integer
             Dim k As Integer
             Dim cx As Double
-            Dim cy As Double
+            Dim x As Double
 
             RatioCos = 1
             RatioSin = 0
@@ -191,7 +191,7 @@ Public Class FormBall
             ' values below subtract CutR2, so they give the ball tip, not the centre.
             r = (CutterD / 2) + NokosiRyo
             cx = LengX + r
-            cy = -LengX
+            x = -LengX
             j = 1
 
             outfile.WriteLine("%")
@@ -215,7 +215,7 @@ Public Class FormBall
             outfile.WriteLine("M03")     ''//主軸スタート
             ' Positions at angle 0 (X = -LengX) at rapid height. The loop starts one step past
             ' that, so the main program never cuts the angle-0 line; the check program does.
-            outfile.WriteLine("G00X" + Format(cy, "0.000") + "Y" + Format(StartY, "0.000"))
+            outfile.WriteLine("G00X" + Format(x, "0.000") + "Y" + Format(StartY, "0.000"))
             For k = 1 To nx
                 ' Angle-addition step: rotates (RatioCos, RatioSin) by AngR without calling
                 ' Sin/Cos each pass. After nx steps it reaches about (0, 1), with small drift from
@@ -224,23 +224,23 @@ Public Class FormBall
                 NewSin = RatioSin * CosG + RatioCos * SinG
                 ' For example, LengX 5, ball 6 and remainder 0.1 give r 3.1 and cx 8.1. At angle 0
                 ' this gives X -5 and Z 0.1; at 90 degrees it gives X 3.1 and Z -8.0.
-                cy = cx * NewSin - LengX
-                x2 = cx * NewCos - LengX - CutR2
+                x = cx * NewSin - LengX
+                z = cx * NewCos - LengX - CutR2
                 If way = 1 Then
                     ''//一方向のみ
                     If k = 1 Then
                         ' The first pass only needs an X move at rapid height. Later passes end at
                         ' EndY with Z raised, so they rapid back to StartY before plunging.
-                        outfile.WriteLine("G01X" + Format(cy, "0.000"))
+                        outfile.WriteLine("G01X" + Format(x, "0.000"))
                     Else
-                        outfile.WriteLine("G00X" + Format(cy, "0.000") + "Y" + Format(StartY, "0.000"))
+                        outfile.WriteLine("G00X" + Format(x, "0.000") + "Y" + Format(StartY, "0.000"))
                     End If
-                    outfile.WriteLine("G01Z" + Format(x2, "0.000"))
+                    outfile.WriteLine("G01Z" + Format(z, "0.000"))
                     outfile.WriteLine("G01Y" + Format(EndY, "0.000"))
                     outfile.WriteLine("G00Z" + Format(RapidZ, "0.000"))
                 Else
                     ''//往復
-                    outfile.WriteLine("G01X" + Format(cy, "0.000") + "Z" + Format(x2, "0.000"))
+                    outfile.WriteLine("G01X" + Format(x, "0.000") + "Z" + Format(z, "0.000"))
                     If j > 0 Then
                         outfile.WriteLine("Y" + Format(EndY, "0.000"))
                     Else
@@ -266,11 +266,11 @@ Public Class FormBall
             '''''//チェック
             outfile = New StreamWriter(FilePath2)
 
-            ' Rotation and cy are reset for the check program. cx still holds LengX + r from the
+            ' Rotation and x are reset for the check program. cx still holds LengX + r from the
             ' main program.
             RatioCos = 1
             RatioSin = 0
-            cy = -LengX
+            x = -LengX
             outfile.WriteLine("%")
             outfile.WriteLine("(CHECK R CHAMFER BALL)")
             outfile.WriteLine("(R CHAMFER LENGTH " + Format(LengX, "0.00") + ")")
@@ -286,22 +286,22 @@ Public Class FormBall
             outfile.WriteLine("S" + Format(Speed, "0"))
             outfile.WriteLine("F" + Format(Feed, "0"))
             outfile.WriteLine("M03")     ''//主軸スタート
-            outfile.WriteLine("G00X" + Format(cy, "0.000") + "Y" + Format(StartY, "0.000"))
+            outfile.WriteLine("G00X" + Format(x, "0.000") + "Y" + Format(StartY, "0.000"))
             ' Z equal to the remainder is the angle-0 tip height (cx - LengX - CutR2 = NokosiRyo).
             ' One full Y pass is cut there first.
             outfile.WriteLine("G01Z" + Format(NokosiRyo, "0.000"))
             outfile.WriteLine("G01Y" + Format(EndY, "0.000"))
             outfile.WriteLine("G00Z" + Format(RapidZ, "0.000"))
-            outfile.WriteLine("G00X" + Format(cy, "0.000") + "Y" + Format(StartY, "0.000"))
+            outfile.WriteLine("G00X" + Format(x, "0.000") + "Y" + Format(StartY, "0.000"))
             outfile.WriteLine("G01Z" + Format(NokosiRyo, "0.000"))
             ' The check program traces the whole profile in X and Z at StartY only, with no Y
             ' passes.
             For k = 1 To nx
                 NewCos = RatioCos * CosG - RatioSin * SinG
                 NewSin = RatioSin * CosG + RatioCos * SinG
-                cy = cx * NewSin - LengX
-                x2 = cx * NewCos - LengX - CutR2
-                outfile.WriteLine("G01X" + Format(cy, "0.000") + "Z" + Format(x2, "0.000"))
+                x = cx * NewSin - LengX
+                z = cx * NewCos - LengX - CutR2
+                outfile.WriteLine("G01X" + Format(x, "0.000") + "Z" + Format(z, "0.000"))
                 RatioCos = NewCos
                 RatioSin = NewSin
             Next
@@ -363,30 +363,30 @@ Public Class FormBall
         Try
             ' There are fourteen lines, in the same order FormBall_Load reads them. G92 is written
             ' as 1 or 0 and the direction as 1 or 2. Adding a field means changing both places.
-            Dim infile As New StreamWriter(Curdr & "\RMentoriB.ini")
-            infile.WriteLine(txtDia.Text)
-            infile.WriteLine(txtFeed.Text)
-            infile.WriteLine(txtSpeed.Text)
-            infile.WriteLine(txtZkirikomi.Text)
-            infile.WriteLine(txtNokosi.Text)
-            infile.WriteLine(txtZrapid.Text)
-            infile.WriteLine(txtCLen.Text)
-            infile.WriteLine(txtYstart.Text)
-            infile.WriteLine(txtYend.Text)
-            infile.WriteLine(txtDir.Text)
-            infile.WriteLine(txtFile.Text)
-            infile.WriteLine(txtFile2.Text)
+            Dim outfile As New StreamWriter(Curdr & "\RMentoriB.ini")
+            outfile.WriteLine(txtDia.Text)
+            outfile.WriteLine(txtFeed.Text)
+            outfile.WriteLine(txtSpeed.Text)
+            outfile.WriteLine(txtZkirikomi.Text)
+            outfile.WriteLine(txtNokosi.Text)
+            outfile.WriteLine(txtZrapid.Text)
+            outfile.WriteLine(txtCLen.Text)
+            outfile.WriteLine(txtYstart.Text)
+            outfile.WriteLine(txtYend.Text)
+            outfile.WriteLine(txtDir.Text)
+            outfile.WriteLine(txtFile.Text)
+            outfile.WriteLine(txtFile2.Text)
             If RdoBtnYes.Checked Then
-                infile.WriteLine("1")
+                outfile.WriteLine("1")
             Else
-                infile.WriteLine("0")
+                outfile.WriteLine("0")
             End If
             If RdoBtn1way.Checked Then
-                infile.WriteLine("1")
+                outfile.WriteLine("1")
             Else
-                infile.WriteLine("2")
+                outfile.WriteLine("2")
             End If
-            infile.Close()
+            outfile.Close()
         Catch ex As Exception
             If English = True Then
                 MsgBox(Curdr & "RMentoriB.ini file is can't Write." + vbCrLf + ex.Message, , "Error!")

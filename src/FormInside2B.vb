@@ -618,37 +618,37 @@ Public Class FormInside2B
         'ＲＭｅｎＩｎｓｉｄｅ2B.ini ファイルの読み込み
         Try
             If File.Exists(Curdr + "\RMenInside2B.ini") Then
-                Dim sw As New StreamReader(Curdr + "\RMenInside2B.ini")
-                txtDia.Text = sw.ReadLine
-                txtFeed.Text = sw.ReadLine
-                txtSpeed.Text = sw.ReadLine
-                txtZkirikomi.Text = sw.ReadLine
-                txtNokosi.Text = sw.ReadLine
-                txtZrapid.Text = sw.ReadLine
-                txtXHaba.Text = sw.ReadLine
-                txtDepth.Text = sw.ReadLine
-                txtRad.Text = sw.ReadLine
-                txtYstart.Text = sw.ReadLine
-                txtYend.Text = sw.ReadLine
-                txtDir.Text = sw.ReadLine
-                txtFile.Text = sw.ReadLine
-                txtFile2.Text = sw.ReadLine
+                Dim sr As New StreamReader(Curdr + "\RMenInside2B.ini")
+                txtDia.Text = sr.ReadLine
+                txtFeed.Text = sr.ReadLine
+                txtSpeed.Text = sr.ReadLine
+                txtZkirikomi.Text = sr.ReadLine
+                txtNokosi.Text = sr.ReadLine
+                txtZrapid.Text = sr.ReadLine
+                txtXHaba.Text = sr.ReadLine
+                txtDepth.Text = sr.ReadLine
+                txtRad.Text = sr.ReadLine
+                txtYstart.Text = sr.ReadLine
+                txtYend.Text = sr.ReadLine
+                txtDir.Text = sr.ReadLine
+                txtFile.Text = sr.ReadLine
+                txtFile2.Text = sr.ReadLine
                 ' The last two lines are the flags written on close: 1 means G92 is used, and 1
                 ' means one-way.
-                G92 = sw.ReadLine                               'Ｇ92の有無
+                G92 = sr.ReadLine                               'Ｇ92の有無
                 If G92 = 1 Then
                     RdoBtnYes.Checked = True
                 Else
                     RdoBtnNo.Checked = True
                 End If
 
-                way = sw.ReadLine                               '１方向か往復か
+                way = sr.ReadLine                               '１方向か往復か
                 If way = 1 Then
                     RdoBtn1way.Checked = True
                 Else
                     RdoBtn2way.Checked = True
                 End If
-                sw.Close()
+                sr.Close()
             End If
 
             ''READ LANGUAGE FLAG
@@ -836,17 +836,17 @@ Public Class FormInside2B
         ' If that file is missing, nothing changes.
         If File.Exists(Curdr + "\RMenInside2.ini") Then
             Dim i As Integer
-            Dim sw As New StreamReader(Curdr + "\RMenInside2.ini")
+            Dim sr As New StreamReader(Curdr + "\RMenInside2.ini")
             For i = 1 To 10
-                sw.ReadLine()
+                sr.ReadLine()
             Next
-            txtZrapid.Text = sw.ReadLine
-            txtXHaba.Text = sw.ReadLine
-            txtDepth.Text = sw.ReadLine
-            txtRad.Text = sw.ReadLine
-            txtYstart.Text = sw.ReadLine
-            txtYend.Text = sw.ReadLine
-            sw.Close()
+            txtZrapid.Text = sr.ReadLine
+            txtXHaba.Text = sr.ReadLine
+            txtDepth.Text = sr.ReadLine
+            txtRad.Text = sr.ReadLine
+            txtYstart.Text = sr.ReadLine
+            txtYend.Text = sr.ReadLine
+            sr.Close()
         End If
     End Sub
 #End Region

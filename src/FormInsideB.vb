@@ -176,7 +176,7 @@ Public Class FormInsideB
     Private Sub btnExe_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnExe.Click
         Dim b, x, z, i, j, k, dx, dz, rr, hr As Double
         Dim y, nc, ia, code, nx2 As Integer
-        Dim ax, az, iar, ib As Double
+        Dim SinA, CosA, NewSin, NewCos As Double
 
         Dim sw As System.IO.StreamWriter = Nothing
         Try
@@ -313,14 +313,14 @@ Public Class FormInsideB
                 AngR = (pai / 2 - hr) / nx2
                 SinG = Math.Sin(AngR)
                 CosG = Math.Cos(AngR)
-                ax = Math.Sin(hr)
-                az = Math.Cos(hr)
+                SinA = Math.Sin(hr)
+                CosA = Math.Cos(hr)
             Else
                 ' With a wall section, the arc starts at 0 degrees, which is the position of the
                 ' last wall pass.
                 nx2 = nx
-                ax = 0
-                az = 1
+                SinA = 0
+                CosA = 1
             End If
 
             ' Reset because zigzag wall cutting retracted, so the first arc pass must approach
@@ -331,11 +331,11 @@ Public Class FormInsideB
             For ia = 1 To nx2 - 1
                 ' The angle-addition recurrence advances (sin, cos) by AngR without calling
                 ' Sin/Cos on each pass.
-                iar = ax * CosG + az * SinG
-                ib = az * CosG - ax * SinG
-                x = dx - rr * ib
+                NewSin = SinA * CosG + CosA * SinG
+                NewCos = CosA * CosG - SinA * SinG
+                x = dx - rr * NewCos
                 ' The output Z is the ball tip, which is the centre Z minus CutR2.
-                z = dz - rr * iar - CutR2
+                z = dz - rr * NewSin - CutR2
                 If way = 1 Then
                     sw.WriteLine("G00X" & Format$(x, "0.000") & "Y" & Format$(StartY, "0.000"))
                     sw.WriteLine("G00Z" & Format$(z + 10, "0.000"))
@@ -358,8 +358,8 @@ Public Class FormInsideB
                     y = y * -1
                 End If
                 nc = nc + 1
-                ax = iar
-                az = ib
+                SinA = NewSin
+                CosA = NewCos
             Next
             ' The arc end is written from the exact geometry rather than the recurrence: dx - rr*0
             ' and CornerRad - Depth - rr - CutR2 = -Depth + NokosiRyo.
@@ -460,11 +460,11 @@ Public Class FormInsideB
                 AngR = (pai / 2 - hr) / nx2
                 SinG = Math.Sin(AngR)
                 CosG = Math.Cos(AngR)
-                ax = Math.Sin(hr)
-                az = Math.Cos(hr)
+                SinA = Math.Sin(hr)
+                CosA = Math.Cos(hr)
 
                 ' First check point at the start angle, with the tip at NokosiRyo.
-                x = dx - rr * az
+                x = dx - rr * CosA
                 z = NokosiRyo
                 b = -j
                 sw.WriteLine("G00X" & Format$(x, "0.000") & "Y" & Format$(StartY, "0.000"))
@@ -477,20 +477,20 @@ Public Class FormInsideB
                 sw.WriteLine("G01Z" & Format$(z, "0.000"))
             Else
                 nx2 = nx
-                ax = 0
-                az = 1
+                SinA = 0
+                CosA = 1
             End If
 
             ' The arc is traced in X and Z only, at StartY.
             For ia = 1 To nx2 - 1
-                iar = ax * CosG + az * SinG
-                ib = az * CosG - ax * SinG
-                x = dx - rr * ib
-                z = dz - rr * iar - CutR2
+                NewSin = SinA * CosG + CosA * SinG
+                NewCos = CosA * CosG - SinA * SinG
+                x = dx - rr * NewCos
+                z = dz - rr * NewSin - CutR2
 
                 sw.WriteLine("G01X" & Format$(x, "0.000") & "Z" & Format$(z, "0.000"))
-                ax = iar
-                az = ib
+                SinA = NewSin
+                CosA = NewCos
 
             Next
             x = dx

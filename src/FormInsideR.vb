@@ -147,12 +147,12 @@ Partial Public Class FormInsideR
 
     Private Sub btnExe_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnExe.Click
         Dim X1, Z1, Z2, ZC2, Xpitch As Double
-        ' Holds the pass X positions ZZ(1)..ZZ(k). A k over 100 raises an index exception, which
+        ' Holds the pass X positions XX(1)..XX(k). A k over 100 raises an index exception, which
         ' the Catch below reports.
-        Dim ZZ(100) As Double
+        Dim XX(100) As Double
         Dim i, j, k, jj, all2, all3 As Integer
-        Dim OrgR2, NewR2, OrgY, NewY As Double
-        Dim Angle, Pai2, CosA, SinA As Double
+        Dim OrgR2, NewR2, OrgX, NewCos As Double
+        Dim Angle, NewSin, CosA, SinA As Double
         Dim Sw As System.IO.StreamWriter = Nothing
         Try
             If analysis() = False Then Exit Sub
@@ -216,7 +216,7 @@ Partial Public Class FormInsideR
                 k = k + 1
                 ' Outline only: two passes, one at each wall.
                 If all = 0 Then k = 2
-                ' The parity of k and the Y direction pick the starting sign so that ZZ(2) lands
+                ' The parity of k and the Y direction pick the starting sign so that XX(2) lands
                 ' on the -X side when EndY > StartY, and on the +X side otherwise.
                 all3 = k Mod 2
                 If EndY > StartY Then
@@ -235,13 +235,13 @@ Partial Public Class FormInsideR
                 For j = k To 1 Step -1
                     If j = 1 And k > 2 Then
                         ' With more than two passes, the first pass run is the slot centre line.
-                        ZZ(j) = (OrgR2 + NewR2) / 2
+                        XX(j) = (OrgR2 + NewR2) / 2
                     Else
                         If all2 < 0 Then
-                            ZZ(j) = NewR2 + CutterR
+                            XX(j) = NewR2 + CutterR
                             NewR2 = NewR2 + Xpitch
                         Else
-                            ZZ(j) = OrgR2 - CutterR
+                            XX(j) = OrgR2 - CutterR
                             OrgR2 = OrgR2 - Xpitch
                         End If
                         all2 = all2 * -1
@@ -256,7 +256,7 @@ Partial Public Class FormInsideR
                     all2 = 1
                     For j = 1 To k
                         If j = 1 Then
-                            Sw.WriteLine("G00X" & Format(ZZ(j), "0.000") & "Y" & Format(StartY, "0.000"))
+                            Sw.WriteLine("G00X" & Format(XX(j), "0.000") & "Y" & Format(StartY, "0.000"))
                             ' The first approach in the program rapids to 10 above NokosiRyo;
                             ' later approaches rapid to 10 above the current level.
                             If jj = 0 Then
@@ -271,7 +271,7 @@ Partial Public Class FormInsideR
                             Sw.WriteLine("G01Y" & Format(EndY, "0.000") & "F" & Format(FeedD, "0"))
                             Sw.WriteLine("F" & Format(Feed, "0"))
                         Else
-                            Sw.WriteLine("G01X" & Format(ZZ(j), "0.000"))
+                            Sw.WriteLine("G01X" & Format(XX(j), "0.000"))
                             ' The Y direction alternates each pass, so the tool zig-zags without
                             ' retracting.
                             If all2 > 0 Then
@@ -311,15 +311,15 @@ Partial Public Class FormInsideR
             ' step.
             SinG = Math.Sin(AngR) : CosG = Math.Cos(AngR)
             For i = 1 To nx - 1
-                ' Angle addition gives Pai2 = sin(a+g) and NewY = cos(a+g), so the angle advances
+                ' Angle addition gives NewSin = sin(a+g) and NewCos = cos(a+g), so the angle advances
                 ' one step per pass without calling Sin and Cos each time.
-                Pai2 = SinA * CosG + CosA * SinG
-                NewY = CosA * CosG - SinA * SinG
-                OrgR2 = RR * NewY
+                NewSin = SinA * CosG + CosA * SinG
+                NewCos = CosA * CosG - SinA * SinG
+                OrgR2 = RR * NewCos
                 NewR2 = -OrgR2
                 X1 = (OrgR2 - CutterR) * 2
                 ' Tool tip Z with the ball centre on the circle of radius RR at the current angle.
-                Z1 = CentZ - RR * Pai2 - CutR2
+                Z1 = CentZ - RR * NewSin - CutR2
                 ' Near the bottom X1 can be zero or negative. In that case k becomes 2 and the two
                 ' passes sit at plus and minus OrgR2.
                 k = Fix(X1 / Xkirikomi)
@@ -352,13 +352,13 @@ Partial Public Class FormInsideR
                 End If
                 For j = k To 1 Step -1
                     If j = 1 And k > 2 Then
-                        ZZ(j) = (OrgR2 + NewR2) / 2
+                        XX(j) = (OrgR2 + NewR2) / 2
                     Else
                         If all2 < 0 Then
-                            ZZ(j) = NewR2
+                            XX(j) = NewR2
                             NewR2 = NewR2 + Xpitch
                         Else
-                            ZZ(j) = OrgR2
+                            XX(j) = OrgR2
                             OrgR2 = OrgR2 - Xpitch
                         End If
                         all2 = all2 * -1
@@ -367,7 +367,7 @@ Partial Public Class FormInsideR
                 all2 = 1
                 For j = 1 To k
                     If j = 1 Then
-                        Sw.WriteLine("G00X" & Format(ZZ(j), "0.000") & "Y" & Format(StartY, "0.000"))
+                        Sw.WriteLine("G00X" & Format(XX(j), "0.000") & "Y" & Format(StartY, "0.000"))
                         If jj = 0 Then
                             Sw.WriteLine("G00Z" & Format(NokosiRyo + 10, "0.000"))
                             jj = 1
@@ -378,7 +378,7 @@ Partial Public Class FormInsideR
                         Sw.WriteLine("G01Y" & Format(EndY, "0.000") & "F" & Format(FeedD, "0"))
                         Sw.WriteLine("F" & Format(Feed, "0"))
                     Else
-                        Sw.WriteLine("G01X" & Format(ZZ(j), "0.000"))
+                        Sw.WriteLine("G01X" & Format(XX(j), "0.000"))
                         If all2 > 0 Then
                             Sw.WriteLine("G01Y" & Format(EndY, "0.000"))
                         Else
@@ -388,7 +388,7 @@ Partial Public Class FormInsideR
                     all2 = all2 * -1
                 Next j
                 Sw.WriteLine("G00Z" & Format(RapidZ, "0.000"))
-                SinA = Pai2 : CosA = NewY
+                SinA = NewSin : CosA = NewCos
             Next i
             ' Bottom pass at X0: CentZ - RR - CutR2 simplifies to CentZ - LengX + NokosiRyo. The
             ' loop above stops at nx - 1, so this line writes the last step.
@@ -427,57 +427,57 @@ Partial Public Class FormInsideR
                 SinA = Math.Sin(Angle) : CosA = Math.Cos(Angle)
                 ' The check contour traces one side only: +X when EndY > StartY, -X otherwise.
                 If EndY > StartY Then
-                    OrgY = RR * CosA
+                    OrgX = RR * CosA
                 Else
-                    OrgY = -RR * CosA
+                    OrgX = -RR * CosA
                 End If
                 ' At the start angle the tip is at NokosiRyo, as derived in the arc cut.
                 Z1 = NokosiRyo
-                Sw.WriteLine("G00X" & Format(OrgY, "0.000") & "Y" & Format(StartY, "0.000"))
+                Sw.WriteLine("G00X" & Format(OrgX, "0.000") & "Y" & Format(StartY, "0.000"))
                 Sw.WriteLine("G00Z" & Format(Z1 + 10, "0.000"))
                 Sw.WriteLine("G01Z" & Format(Z1, "0.000"))
                 Sw.WriteLine("G01Y" & Format(EndY, "0.000"))
                 Sw.WriteLine("G00Z" & Format(RapidZ, "0.000"))
                 ' Returns to StartY after the Y pass, so the profile below is traced in X and Z at
                 ' StartY.
-                Sw.WriteLine("G00X" & Format(OrgY, "0.000") & "Y" & Format(StartY, "0.000"))
+                Sw.WriteLine("G00X" & Format(OrgX, "0.000") & "Y" & Format(StartY, "0.000"))
                 Sw.WriteLine("G00Z" & Format(Z1 + 10, "0.000"))
                 Sw.WriteLine("G01Z" & Format(Z1, "0.000"))
                 ' Reuses Angle, nx, SinG and CosG from the arc cut above, so that section must run
                 ' first in this method; the check contour then follows the same angular steps as
                 ' the machining passes.
                 For i = 1 To nx - 1
-                    Pai2 = SinA * CosG + CosA * SinG
-                    NewY = CosA * CosG - SinA * SinG
+                    NewSin = SinA * CosG + CosA * SinG
+                    NewCos = CosA * CosG - SinA * SinG
                     If EndY > StartY Then
-                        OrgY = RR * NewY
+                        OrgX = RR * NewCos
                     Else
-                        OrgY = -RR * NewY
+                        OrgX = -RR * NewCos
                     End If
-                    Z1 = CentZ - RR * Pai2 - CutR2
-                    Sw.WriteLine("G01X" & Format(OrgY, "0.000") & "Z" & Format(Z1, "0.000"))
-                    SinA = Pai2 : CosA = NewY
+                    Z1 = CentZ - RR * NewSin - CutR2
+                    Sw.WriteLine("G01X" & Format(OrgX, "0.000") & "Z" & Format(Z1, "0.000"))
+                    SinA = NewSin : CosA = NewCos
                 Next i
-                OrgY = 0
+                OrgX = 0
                 Z1 = CentZ - LengX + NokosiRyo
-                Sw.WriteLine("G01X" & Format(OrgY, "0.000") & "Z" & Format(Z1, "0.000"))
+                Sw.WriteLine("G01X" & Format(OrgX, "0.000") & "Z" & Format(Z1, "0.000"))
                 Sw.WriteLine("G01Z" & Format(NokosiRyo, "0.000"))
             Else
                 If EndY > StartY Then
-                    OrgY = LengX - CutterR
+                    OrgX = LengX - CutterR
                 Else
-                    OrgY = CutterR - LengX
+                    OrgX = CutterR - LengX
                 End If
                 ' Z2 is the bottom of the wall section. The loop below steps down to it the same
                 ' way the wall passes do, ending exactly at Z2.
                 Z1 = NokosiRyo : Z2 = CentZ - CutR2
                 '   Ｚ座標下限が円の中心より小さい時 （＋の時は縦切削は無し）
-                Sw.WriteLine("G00X" & Format(OrgY, "0.000") & "Y" & Format(StartY, "0.000"))
+                Sw.WriteLine("G00X" & Format(OrgX, "0.000") & "Y" & Format(StartY, "0.000"))
                 Sw.WriteLine("G00Z" & Format(Z1 + 10, "0.000"))
                 Sw.WriteLine("G01Z" & Format(Z1, "0.000"))
                 Sw.WriteLine("G01Y" & Format(EndY, "0.000"))
                 Sw.WriteLine("G00Z" & Format(RapidZ, "0.000"))
-                Sw.WriteLine("G00X" & Format(OrgY, "0.000") & "Y" & Format(StartY, "0.000"))
+                Sw.WriteLine("G00X" & Format(OrgX, "0.000") & "Y" & Format(StartY, "0.000"))
                 Sw.WriteLine("G00Z" & Format(Z1 + 10, "0.000"))
                 Sw.WriteLine("G01Z" & Format(Z1, "0.000"))
                 Z1 = Z1 - Zkirikomi
@@ -496,20 +496,20 @@ Partial Public Class FormInsideR
                 SinA = 0 : CosA = 1
                 ' Starts from angle 0, as in the else branch of the arc cut.
                 For i = 1 To nx - 1
-                    Pai2 = SinA * CosG + CosA * SinG
-                    NewY = CosA * CosG - SinA * SinG
+                    NewSin = SinA * CosG + CosA * SinG
+                    NewCos = CosA * CosG - SinA * SinG
                     If EndY > StartY Then
-                        OrgY = RR * NewY
+                        OrgX = RR * NewCos
                     Else
-                        OrgY = -RR * NewY
+                        OrgX = -RR * NewCos
                     End If
-                    Z1 = CentZ - RR * Pai2 - CutR2
-                    Sw.WriteLine("G01X" & Format(OrgY, "0.000") & "Z" & Format(Z1, "0.000"))
-                    SinA = Pai2 : CosA = NewY
+                    Z1 = CentZ - RR * NewSin - CutR2
+                    Sw.WriteLine("G01X" & Format(OrgX, "0.000") & "Z" & Format(Z1, "0.000"))
+                    SinA = NewSin : CosA = NewCos
                 Next i
-                OrgY = 0
+                OrgX = 0
                 Z1 = CentZ - LengX + NokosiRyo
-                Sw.WriteLine("G01X" & Format(OrgY, "0.000") & "Z" & Format(Z1, "0.000"))
+                Sw.WriteLine("G01X" & Format(OrgX, "0.000") & "Z" & Format(Z1, "0.000"))
                 Sw.WriteLine("G01Z" & Format(NokosiRyo, "0.000"))
             End If
             Sw.WriteLine("G00Z" & Format(RapidZ, "0.000"))
